@@ -1,0 +1,141 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class dlgEbayMemberID
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
+        Me.OK_Button = New PaddedButton
+        Me.Cancel_Button = New PaddedButton
+        Me.KryptonPanel1 = New ComponentFactory.Krypton.Toolkit.KryptonPanel
+        Me.KryptonGroup1 = New ComponentFactory.Krypton.Toolkit.KryptonGroup
+        Me.lblNote = New ComponentFactory.Krypton.Toolkit.KryptonLabel
+        Me.lblTitle = New ComponentFactory.Krypton.Toolkit.KryptonLabel
+        Me.txtEbayID = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
+        Me.TableLayoutPanel1.SuspendLayout()
+        CType(Me.KryptonPanel1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.KryptonPanel1.SuspendLayout()
+        CType(Me.KryptonGroup1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.KryptonGroup1.Panel.SuspendLayout()
+        Me.KryptonGroup1.SuspendLayout()
+        Me.SuspendLayout()
+        'TableLayoutPanel1
+        Me.TableLayoutPanel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TableLayoutPanel1.BackColor = System.Drawing.Color.Transparent
+        Me.TableLayoutPanel1.ColumnCount = 2
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.OK_Button, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Cancel_Button, 1, 0)
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(179, 131)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 1
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(146, 29)
+        Me.TableLayoutPanel1.TabIndex = 0
+        'OK_Button
+        Me.OK_Button.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.OK_Button.Location = New System.Drawing.Point(3, 3)
+        Me.OK_Button.Name = "OK_Button"
+        Me.OK_Button.Size = New System.Drawing.Size(67, 23)
+        Me.OK_Button.TabIndex = 0
+        Me.OK_Button.Values.Text = "OK"
+        'Cancel_Button
+        Me.Cancel_Button.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Cancel_Button.Location = New System.Drawing.Point(76, 3)
+        Me.Cancel_Button.Name = "Cancel_Button"
+        Me.Cancel_Button.Size = New System.Drawing.Size(67, 23)
+        Me.Cancel_Button.TabIndex = 1
+        Me.Cancel_Button.Values.Text = "Cancel"
+        'KryptonPanel1
+        Me.KryptonPanel1.Controls.Add(Me.KryptonGroup1)
+        Me.KryptonPanel1.Controls.Add(Me.TableLayoutPanel1)
+        Me.KryptonPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.KryptonPanel1.Location = New System.Drawing.Point(0, 0)
+        Me.KryptonPanel1.Name = "KryptonPanel1"
+        Me.KryptonPanel1.PanelBackStyle = CType(58, ComponentFactory.Krypton.Toolkit.PaletteBackStyle)
+        Me.KryptonPanel1.Size = New System.Drawing.Size(337, 172)
+        Me.KryptonPanel1.TabIndex = 1
+        'KryptonGroup1
+        Me.KryptonGroup1.GroupBackStyle = CType(23, ComponentFactory.Krypton.Toolkit.PaletteBackStyle)
+        Me.KryptonGroup1.GroupBorderStyle = CType(23, ComponentFactory.Krypton.Toolkit.PaletteBorderStyle)
+        Me.KryptonGroup1.Location = New System.Drawing.Point(3, 3)
+        Me.KryptonGroup1.Name = "KryptonGroup1"
+        'KryptonGroup1.Panel
+        Me.KryptonGroup1.Panel.Controls.Add(Me.lblNote)
+        Me.KryptonGroup1.Panel.Controls.Add(Me.lblTitle)
+        Me.KryptonGroup1.Panel.Controls.Add(Me.txtEbayID)
+        Me.KryptonGroup1.Size = New System.Drawing.Size(331, 122)
+        Me.KryptonGroup1.TabIndex = 1
+        'lblNote
+        Me.lblNote.AutoSize = False
+        Me.lblNote.Location = New System.Drawing.Point(7, 72)
+        Me.lblNote.Name = "lblNote"
+        Me.lblNote.Size = New System.Drawing.Size(313, 40)
+        Me.lblNote.TabIndex = 6
+        Me.lblNote.Values.Text = "This license is unique for your computer and eBay ID. It's not possible to transf" & _
+            "er this license to another computer or eBay ID."
+        'lblTitle
+        Me.lblTitle.Location = New System.Drawing.Point(7, 19)
+        Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.Size = New System.Drawing.Size(148, 19)
+        Me.lblTitle.TabIndex = 2
+        Me.lblTitle.Values.Text = "Your eBay User ID(member ID)"
+        'txtEbayID
+        Me.txtEbayID.Location = New System.Drawing.Point(7, 44)
+        Me.txtEbayID.Name = "txtEbayID"
+        Me.txtEbayID.Size = New System.Drawing.Size(313, 22)
+        Me.txtEbayID.TabIndex = 4
+        'dlgEbayMemberID
+        Me.AcceptButton = Me.OK_Button
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.Cancel_Button
+        Me.ClientSize = New System.Drawing.Size(337, 172)
+        Me.Controls.Add(Me.KryptonPanel1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "dlgEbayMemberID"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Verify your eBay User ID"
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        CType(Me.KryptonPanel1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.KryptonPanel1.ResumeLayout(False)
+        Me.KryptonGroup1.Panel.ResumeLayout(False)
+        Me.KryptonGroup1.Panel.PerformLayout()
+        CType(Me.KryptonGroup1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.KryptonGroup1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents OK_Button As PaddedButton
+    Friend WithEvents Cancel_Button As PaddedButton
+    Friend WithEvents KryptonPanel1 As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents KryptonGroup1 As ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Friend WithEvents lblNote As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents lblTitle As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtEbayID As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+
+End Class

@@ -1,0 +1,20 @@
+Public Class dlgEbayMemberID
+
+    Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        ' Only OK stores the ID; a blank or all-space entry is passed on as an empty string.
+        AppState.License.writeev_eBayID(txtEbayID.Text.Trim)
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+    Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub dlgEbayMemberID_Load(sender As Object, e As EventArgs) Handles Me.Load
+        txtEbayID.Text = AppState.License.readev_eBayID
+        ' Focus goes to the box so the stored ID can be edited at once.
+        txtEbayID.Select()
+    End Sub
+End Class

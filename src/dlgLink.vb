@@ -1,0 +1,50 @@
+Public Class dlgLink
+
+    ''' <summary>
+    ''' Stays False until Load, so selection changes made while the dialog is being set up leave
+    ''' txtURL alone.
+    ''' </summary>
+    Dim _mLoaded As Boolean = False
+
+#Region "Buttons"
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        DialogResult = Windows.Forms.DialogResult.Cancel
+        Close()
+    End Sub
+#End Region
+
+    Sub New()
+
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+    End Sub
+
+    Private Sub dlgLink_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        _mLoaded = True
+    End Sub
+
+    Private Sub SetTextURL(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLinkType.SelectedIndexChanged
+        If _mLoaded = True Then
+            Dim _Protocol As String = cmbLinkType.Text
+            ' Anchor gets no colon; other types append one, e.g. "Email" gives "Email:".
+            If _Protocol <> "Anchor" Then
+                _Protocol = _Protocol + ":"
+            End If
+            If txtURL.Text.StartsWith("Anchor") Then
+                txtURL.Text = txtURL.Text.Replace("Anchor", _Protocol)
+            ElseIf txtURL.Text.StartsWith("http://") Then
+                txtURL.Text = txtURL.Text.Replace("http://", _Protocol)
+            ElseIf txtURL.Text.StartsWith("mailto:") Then
+                txtURL.Text = txtURL.Text.Replace("mailto:", _Protocol)
+            Else
+                ' Text without a known prefix is discarded and replaced by the bare prefix.
+                txtURL.Text = _Protocol
+            End If
+        End If
+    End Sub
+End Class
