@@ -21,8 +21,10 @@ Friend Module AppState
 	Public IsBusy As Boolean = False
 
 	Public Editor As HtmlEditor
-	Public dbWriter As SqliteDataAccess
-	Public SettingsData As SettingsRecord
+	Public DataAccess As SqliteDataAccess
+	Public Settings As SettingsRecord
+	' "free", "file" or "none", as dlgTemplate records the last template choice
+	Public TemplateStatus As String = String.Empty
 
 	' This lets us call the template form from anywhere in the application
 	Public FreeTemplatesDialog As _Ebay_Ad_Maker.dlgFreeTemplates = Nothing
@@ -40,6 +42,30 @@ Friend Module AppState
 	Public WithEvents daBuiltins As SQLiteDataAdapter = Nothing
 
 	Friend _isReady As Boolean = True
+
+	Public Function GetSettingsAdapter() As SQLiteDataAdapter
+		Return daSettings
+	End Function
+
+	Public Sub SetSettingsAdapter(ByVal adapter As SQLiteDataAdapter)
+		daSettings = adapter
+	End Sub
+
+	Public Function GetInsertsAdapter() As SQLiteDataAdapter
+		Return daInserts
+	End Function
+
+	Public Sub SetInsertsAdapter(ByVal adapter As SQLiteDataAdapter)
+		daInserts = adapter
+	End Sub
+
+	Public Function GetBuiltinsAdapter() As SQLiteDataAdapter
+		Return daBuiltins
+	End Function
+
+	Public Sub SetBuiltinsAdapter(ByVal adapter As SQLiteDataAdapter)
+		daBuiltins = adapter
+	End Sub
 
 #End Region
 

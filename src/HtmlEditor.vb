@@ -744,6 +744,10 @@ Partial Public NotInheritable Class HtmlEditor
     End Sub
 
     Private Sub MarqueeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MarqueeToolStripMenuItem.Click
+        If AppState.Settings.GetValue11() = StringResources.ResolveString(1783981785) Then
+            Dim dlg As New dlgMarqueeHelp()
+            dlg.ShowDialog()
+        End If
         Editor.Document.ExecCommand(StringResources.ResolveString(1783986465), False, Nothing)
     End Sub
 
@@ -954,9 +958,9 @@ Partial Public NotInheritable Class HtmlEditor
 
     Private Sub cmbInserts_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbInserts.SelectedIndexChanged
 
-        ' Text is read through AppState.MainEditor while indexes come from Me; the two agree only
-        ' when this control is AppState.MainEditor.
-        Select Case AppState.MainEditor.cmbInserts.Text
+        ' Text is read through AppState.Editor while indexes come from Me; the two agree only
+        ' when this control is AppState.Editor.
+        Select Case AppState.Editor.cmbInserts.Text
 
             ' The outer Case lists every fixed entry. 1783986547 and 1783974183 match no inner
             ' Case, so choosing them, including the reset done by cmbInserts_Leave, only returns
@@ -965,7 +969,7 @@ Partial Public NotInheritable Class HtmlEditor
                  StringResources.ResolveString(1783974183), StringResources.ResolveString(1783986529), StringResources.ResolveString(1783977226),
                  StringResources.ResolveString(1783984072), StringResources.ResolveString(1783986828)
 
-                Select Case AppState.MainEditor.cmbInserts.Text
+                Select Case AppState.Editor.cmbInserts.Text
 
                     Case StringResources.ResolveString(1783974587)
                         ' Index 1 holds this entry only while FillInserts has kept it; a match
@@ -1060,7 +1064,7 @@ Partial Public NotInheritable Class HtmlEditor
         Dim backgroundsDialog As New _Ebay_Ad_Maker.dlgCustomizeBackgrounds
         ' Strings are immutable, so the dialog gets a snapshot; edits there do not reach the
         ' editor through this field.
-        backgroundsDialog._htmlContent = AppState.MainEditor.Editor.DocumentText
+        backgroundsDialog._htmlContent = AppState.Editor.Editor.DocumentText
         backgroundsDialog.ShowDialog()
     End Sub
 
@@ -1155,4 +1159,28 @@ Partial Public NotInheritable Class HtmlEditor
 
 #End Region
 
+    Friend Function GetEditor() As RichTextBrowser
+        Return Editor
+    End Function
+
+    Friend Function GetEditorContainer() As ToolStripContainer
+        Return ToolStripContainer1
+    End Function
+
+    Friend Function GetEditorPanel() As ComponentFactory.Krypton.Toolkit.KryptonPanel
+        Return KryptonPanel1
+    End Function
+
+    Friend Function GetEditContextMenu() As ContextMenuStrip
+        Return ContextMenuStrip1
+    End Function
+
 End Class
+
+Public Enum SelectionType
+    UnorderedList
+    OrderedList
+    Indent
+    Paragraph
+    Normal
+End Enum

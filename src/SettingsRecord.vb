@@ -1,5 +1,5 @@
 ''' <summary>
-''' Cached copy of the first row of SettingsTable. Each setter writes one column through dbWriter
+''' Cached copy of the first row of SettingsTable. Each setter writes one column through DataAccess
 ''' and changes the cached field only if the write reports success.
 ''' </summary>
 Public NotInheritable Class SettingsRecord
@@ -57,7 +57,7 @@ Public NotInheritable Class SettingsRecord
 	''' </summary>
 	Private Sub updateInfo(ByVal columnId As Byte, ByRef propertyInfo As String, ByVal value As String)
 		If propertyInfo <> value Then
-			If dbWriter.UpdateRecord(1, columnId, value, AppDirectory & StringResources.ResolveString(1783983761), StringResources.ResolveString(1783983749)) Then
+			If DataAccess.UpdateRecord(1, columnId, value, AppDirectory & StringResources.ResolveString(1783983761), StringResources.ResolveString(1783983749)) Then
 				propertyInfo = value
 			End If
 		End If
@@ -165,6 +165,19 @@ Public NotInheritable Class SettingsRecord
 
 	Public Sub SetValue12(ByVal value As String)
 		updateInfo(12, mstrEbayShippingHeader, value)
+	End Sub
+
+	''' <summary>
+	''' Turns a help box off through its setter. Column 12 holds the HTML Tidy help option and
+	''' column 11 the marquee help option; each shows while it keeps its first-start value.
+	''' </summary>
+	Public Sub DisableOption(ByVal optionName As String)
+		Select Case optionName
+			Case "HTMLTidyHelpDisplay"
+				SetValue12("0")
+			Case "marqueehelp"
+				SetValue11("0")
+		End Select
 	End Sub
 
 #End Region

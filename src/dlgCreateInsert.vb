@@ -26,12 +26,12 @@ Public Class dlgCreateInsert
                 ' A count of 1 means this is the first insert, so the separator and heading are
                 ' added once.
                 If AppState.InsertsTable.Rows.Count = 1 Then
-                    AppState.p_dlg_designer.KryptonComboBox1.Items.Insert(2, "-------------")
-                    AppState.p_dlg_designer.KryptonComboBox1.Items.Insert(4, "Ad Elements")
+                    AppState.Editor.cmbInserts.Items.Insert(2, "-------------")
+                    AppState.Editor.cmbInserts.Items.Insert(4, "Ad Elements")
                 End If
                 ' New names go before the last seven combo entries; with 12 items the name lands
                 ' at index 5.
-                AppState.p_dlg_designer.KryptonComboBox1.Items.Insert(AppState.p_dlg_designer.KryptonComboBox1.Items.Count - 7, Me.txtInsertName.Text.Trim)
+                AppState.Editor.cmbInserts.Items.Insert(AppState.Editor.cmbInserts.Items.Count - 7, Me.txtInsertName.Text.Trim)
             Else
                 KryptonMessageBox.Show("Insert name already exists. Please try another one.", AppState.AppCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' Returning without closing keeps the dialog open so another name can be tried.
@@ -59,8 +59,8 @@ Public Class dlgCreateInsert
 
         If AppState.DefaultLimit <> -1 Then
             If AppState.InsertsTable.Rows.Count = AppState.DefaultLimit Then
-                If AppState.p_dlg_designer.KryptonComboBox1.Items(1).ToString = "-------------" Then
-                    AppState.p_dlg_designer.KryptonComboBox1.Items.RemoveAt(1)
+                If AppState.Editor.cmbInserts.Items(1).ToString = "-------------" Then
+                    AppState.Editor.cmbInserts.Items.RemoveAt(1)
                 End If
             End If
         End If

@@ -9,6 +9,22 @@ Public Class dlgCustomizeBackgrounds
     Friend _htmlContent As String = String.Empty
     Private loaded As Boolean = False
 
+    ' The grid's column headers and the cancel text for a template with no cells.
+    Private NotInheritable Class myResources
+        Friend Const LABEL As String = "Label"
+        Friend Const BGCOLOR As String = "Background Color"
+        Friend Const BORDER_COLOR As String = "Border Color"
+        Friend Const BGIMAGE As String = "Background Image"
+        Friend Const CANCEL_WITHOUT_EDIT As String = "Close"
+    End Class
+
+    ' What AppState.TakeValue leaves where a cell's background colour stood, and what
+    ' TakeQuotedValue leaves where its border colour stood; Apply writes the grid's colours there.
+    Private ReadOnly BG_COLOR_1 As String = StringResources.ResolveString(1783984311)
+    Private Const BG_COLOR_2 As String = "Template Title"
+    ' What AppState.TakeValueOrDefault gives for a cell with no background image.
+    Private Const noBGExpression As String = "from Browser"
+
     Private Sub OK_Button_Click(sender As System.Object, e As System.EventArgs) Handles OkButton.Click
         ApplyTextChanges()
         Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -165,7 +181,7 @@ Public Class dlgCustomizeBackgrounds
                             .HeadingLabel.Text = row.Cells(0).Value.ToString + " - " + PagesGrid.Columns(1).HeaderText
                             .ColorButton.SelectedColor = AppState.ColorFromHtml(row.Cells(1).Value.ToString)
                             If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                                row.Cells(1).Value = .TextBox_Input.Text
+                                row.Cells(1).Value = .ColorTextBox.Text
                             End If
                         End With
                     End If
@@ -176,7 +192,7 @@ Public Class dlgCustomizeBackgrounds
                             .HeadingLabel.Text = row.Cells(0).Value.ToString + " - " + PagesGrid.Columns(3).HeaderText
                             .ColorButton.SelectedColor = AppState.ColorFromHtml(row.Cells(3).Value.ToString)
                             If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                                row.Cells(3).Value = .TextBox_Input.Text
+                                row.Cells(3).Value = .ColorTextBox.Text
                             End If
                         End With
                     End If
@@ -261,10 +277,10 @@ Public Class dlgCustomizeBackgrounds
             ' close ends the write stream so the document finishes loading.
             AppState.FreeTemplatesDialog.PreviewDocument.close()
         Else
-            AppState.EditorForm.WebCtrlDoc.write(text)
-            AppState.EditorForm.WebCtrlDoc.close()
-            AppState.EditorForm.EditorFrame.UpdateDocumentText()
-            AppState.EditorForm.EditorFrame.MakeOverlay()
+            AppState.Editor._domDocument.write(text)
+            AppState.Editor._domDocument.close()
+            AppState.Editor.Editor.SyncDocument()
+            AppState.Editor.Editor.RefreshDocument()
         End If
 
     End Sub

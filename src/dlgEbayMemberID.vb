@@ -2,7 +2,7 @@ Public Class dlgEbayMemberID
 
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' Only OK stores the ID; a blank or all-space entry is passed on as an empty string.
-        AppState.License.writeev_eBayID(txtEbayID.Text.Trim)
+        AppState.Settings.SetValue1(txtEbayID.Text.Trim)
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
@@ -13,8 +13,17 @@ Public Class dlgEbayMemberID
     End Sub
 
     Private Sub dlgEbayMemberID_Load(sender As Object, e As EventArgs) Handles Me.Load
-        txtEbayID.Text = AppState.License.readev_eBayID
+        txtEbayID.Text = AppState.Settings.GetValue1()
         ' Focus goes to the box so the stored ID can be edited at once.
         txtEbayID.Select()
     End Sub
+
+    Friend Function GetLblNote() As ComponentFactory.Krypton.Toolkit.KryptonLabel
+        Return lblNote
+    End Function
+
+    Friend Function GetTxtEbayID() As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+        Return txtEbayID
+    End Function
+
 End Class

@@ -151,4 +151,17 @@ Public Class dlgEditInserts
 			drPic.Item(2) = txtHTML.Text
 		End If
 	End Sub
+
+    Friend Function GetRestoreButton() As PaddedButton
+        Return btnRestore
+    End Function
+
+    Friend Function GetDeleteButton() As PaddedButton
+        Return btnDelete
+    End Function
+
+    Friend Function GetNameTextBox() As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+        Return txtName
+    End Function
+
 End Class

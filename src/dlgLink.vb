@@ -47,4 +47,17 @@ Public Class dlgLink
             End If
         End If
     End Sub
+
+    Friend Function GetTargetCombo() As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+        Return cmbTarget
+    End Function
+
+    Friend Function GetLinkTypeCombo() As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+        Return cmbLinkType
+    End Function
+
+    Friend Function GetUrlTextBox() As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+        Return txtURL
+    End Function
+
 End Class

@@ -16,10 +16,10 @@ Public Class dlgTemplate
                     ' the marker must contain it at least twice.
                     strhtml = templateParts(2)
                 End If
-                AppState.HtmlEditor.EditorDocument.write(strhtml)
-                AppState.HtmlEditor.EditorDocument.close()
+                AppState.Editor._domDocument.write(strhtml)
+                AppState.Editor._domDocument.close()
                 buttonEnabler()
-                My.Forms.frmMain.txtTitle.Text = AppState.HtmlEditor.wbEditor.StatusText
+                My.Forms.Form1.Text = AppState.Editor.Editor.StatusText
             End If
             AppState.FreeTemplatesDialog = Nothing
         ElseIf rdbHTML.Checked Then
@@ -30,11 +30,11 @@ Public Class dlgTemplate
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
                     Dim cTemplate As String
                     cTemplate = AppState.ReadAllText(.FileName)
-                    AppState.HtmlEditor.EditorDocument.write(cTemplate)
-                    AppState.HtmlEditor.EditorDocument.close()
+                    AppState.Editor._domDocument.write(cTemplate)
+                    AppState.Editor._domDocument.close()
                     ' Checking this first makes buttonEnabler take the branch that updates and
                     ' tidies the HTML code.
-                    My.Forms.frmMain.rdbHTML.Checked = True
+                    My.Forms.Form1.OnRadioButton.Checked = True
                     ' Files picked from inside Templates are not copied again; the path check
                     ' ignores case.
                     If Not Path.GetDirectoryName(.FileName).ToLower = AppState.AppDirectory.ToLower & "\Templates" Then
@@ -49,8 +49,8 @@ Public Class dlgTemplate
             End With
         Else
             ' Writing an empty document clears any HTML already entered for the listing.
-            AppState.HtmlEditor.EditorDocument.write(String.Empty)
-            AppState.HtmlEditor.EditorDocument.close()
+            AppState.Editor._domDocument.write(String.Empty)
+            AppState.Editor._domDocument.close()
             buttonEnabler()
 
         End If
@@ -64,27 +64,27 @@ Public Class dlgTemplate
     End Sub
     Private Sub buttonEnabler()
         If AppState._isReady Then
-            My.Forms.frmMain.btnAddPictures.Enabled = True
-            My.Forms.frmMain.btnRemovePictures.Enabled = True
+            My.Forms.Form1.PreviewButton.Enabled = True
+            My.Forms.Form1.ViewHtmlButton.Enabled = True
         End If
-        My.Forms.frmMain.btnSave.Enabled = True
-        AppState.HtmlEditor.tool.TopToolStripPanel.Enabled = True
-        My.Forms.frmMain.configureEnabler()
-        If (My.Forms.frmMain.rdbHTML.Checked) Then
-            AppState.HtmlEditor.wbEditor.updateHTMLCode()
-            AppState.HtmlEditor.wbEditor.tidyCode()
+        My.Forms.Form1.SaveButton.Enabled = True
+        AppState.Editor.ToolStripContainer1.TopToolStripPanel.Enabled = True
+        My.Forms.Form1.SetEditingEnabled(AppState._isReady)
+        If (My.Forms.Form1.OnRadioButton.Checked) Then
+            AppState.Editor.Editor.SyncDocument()
+            AppState.Editor.Editor.RefreshDocument()
         Else
-            My.Forms.frmMain.rdbHTML.Checked = True
+            My.Forms.Form1.OnRadioButton.Checked = True
         End If
     End Sub
 
     Private Sub checkTemplate()
         If rdbFree.Checked Then
-            AppState.CurrentListing.setTemplateStatus("free")
+            AppState.TemplateStatus = "free"
         ElseIf rdbHTML.Checked Then
-            AppState.CurrentListing.setTemplateStatus("file")
+            AppState.TemplateStatus = "file"
         ElseIf rdbNone.Checked Then
-            AppState.CurrentListing.setTemplateStatus("none")
+            AppState.TemplateStatus = "none"
 
         End If
     End Sub
@@ -98,7 +98,7 @@ Public Class dlgTemplate
 
         ' Any status other than "free" or "file" selects None, overriding the designer default of
         ' Free.
-        Select Case AppState.CurrentListing.getTemplateStatus
+        Select Case AppState.TemplateStatus
             Case "free"
                 rdbFree.Checked = True
             Case "file"
@@ -107,4 +107,9 @@ Public Class dlgTemplate
                 rdbNone.Checked = True
         End Select
     End Sub
+
+    Friend Function GetLblNote() As ComponentFactory.Krypton.Toolkit.KryptonLabel
+        Return lblNote
+    End Function
+
 End Class
