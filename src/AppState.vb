@@ -141,6 +141,8 @@ Friend Module AppState
 			Else
 				boolExists = True
 			End If
+			' The response is closed, or it keeps one of the few connections allowed per host.
+			webRes.Close()
 		End If
 
 		Return boolExists

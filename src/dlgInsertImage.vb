@@ -25,14 +25,14 @@ Public Class dlgInsertImage
         If AlignmentComboBox.Text = "(Default)" Then
             _args = String.Empty
         Else
-            _args = " align=""" & AlignmentComboBox.Text.ToLower
+            _args = " align=""" & AlignmentComboBox.Text.ToLower & """"
         End If
 
         Dim _vspace As String
         If CInt(VerticalNumeric.Value) = 0 Then
             _vspace = String.Empty
         Else
-            _vspace = " vspace=""" & VerticalNumeric.Value.ToString
+            _vspace = " vspace=""" & VerticalNumeric.Value.ToString & """"
         End If
 
         Dim _dimensions As String = String.Empty
@@ -44,9 +44,8 @@ Public Class dlgInsertImage
             " border=""" & BorderNumeric.Value.ToString & _
             """ hspace=""" & HorizontalNumeric.Value.ToString & _
             """ alt=""" & AltTextBox.Text & _
-            """" & _vspace & _
-            " align=""" & AlignmentComboBox.Text.ToLower & _
-            """ src=""" & UrlTextBox.Text & _
+            """" & _vspace & _args & _
+            " src=""" & UrlTextBox.Text & _
             """ />"
 
         ' Setting DialogResult closes the modal dialog, so the cursor reset below runs on a
@@ -126,10 +125,10 @@ Public Class dlgInsertImage
         Dim _location_of_property As Integer = ResultHtml.ToLower.IndexOf(arg_property)
 
         If _location_of_property <> -1 Then
-            Dim _value_start_location As Integer = InStr(_location_of_property + 1, ResultHtml, """ ")
+            Dim _value_start_location As Integer = InStr(_location_of_property + 1, ResultHtml, """")
             Dim _value_end_location As Integer = InStr(_value_start_location, ResultHtml, " ")
             If _value_end_location > 0 Then
-                _return_value = ResultHtml.Substring(_value_start_location, _value_end_location - _value_start_location - 1)
+                _return_value = ResultHtml.Substring(_value_start_location, _value_end_location - _value_start_location - 1).Trim(""""c)
             End If
         Else
             If arg_property = "height" Then
