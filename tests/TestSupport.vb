@@ -21,8 +21,17 @@ Friend NotInheritable Class ModalCloser
 
     ''' <summary>The next modal form of type T gets this answer instead of being closed.</summary>
     Public Sub Answer(Of T As Form)(ByVal act As Action(Of T))
-        If Not _answers.ContainsKey(GetType(T)) Then _answers(GetType(T)) = New Queue(Of Action(Of Form))
-        _answers(GetType(T)).Enqueue(Sub(f) act(CType(f, T)))
+        Enqueue(GetType(T), Sub(f) act(CType(f, T)))
+    End Sub
+
+    ''' <summary>The next message box gets this result instead of Cancel.</summary>
+    Public Sub AnswerMessageBox(ByVal result As DialogResult)
+        Enqueue(GetType(MessageBox).Assembly.GetTypes().First(Function(t) t.Name = "MessageBoxForm"), Sub(f) f.DialogResult = result)
+    End Sub
+
+    Private Sub Enqueue(ByVal formType As Type, ByVal act As Action(Of Form))
+        If Not _answers.ContainsKey(formType) Then _answers(formType) = New Queue(Of Action(Of Form))
+        _answers(formType).Enqueue(act)
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
@@ -32,7 +41,9 @@ Friend NotInheritable Class ModalCloser
             If text IsNot Nothing AndAlso Not _answered.Contains(f) Then Messages.Add(CStr(text.GetValue(f)))
             If Not _answered.Contains(f) AndAlso _answers.ContainsKey(f.GetType()) AndAlso _answers(f.GetType()).Count > 0 Then
                 _answered.Add(f)
-                _answers(f.GetType()).Dequeue()(f)
+                ' Run after this tick returns, so that boxes the answer opens are answered too.
+                Dim answer = _answers(f.GetType()).Dequeue()
+                f.BeginInvoke(Sub() answer(f))
             Else
                 _answered.Add(f)
                 f.Close()
