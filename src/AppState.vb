@@ -89,13 +89,17 @@ Friend Module AppState
 	''' </summary>
 	Private Sub initRowUpdate(ByVal e As System.Data.Common.RowUpdatedEventArgs)
 
-		If e.StatementType = StatementType.Insert Then
-			Dim cmdNewID As New SQLiteCommand("SELECT seq FROM sqlite_sequence WHERE name = 'vector'", e.Command.Connection)
-			e.Row.Item("idVector") = cmdNewID.ExecuteScalar
-			' Marks the row unchanged so a later Update does not send it again.
-			e.Row.AcceptChanges()
-		ElseIf e.StatementType = StatementType.Delete Then
-			e.Row.AcceptChanges()
+		' Only a change that was stored gets its key and is accepted; a failed one stays pending.
+		If e.Status <> UpdateStatus.ErrorsOccurred Then
+			If e.StatementType = StatementType.Insert Then
+				Using cmdNewID As New SQLiteCommand("SELECT seq FROM sqlite_sequence WHERE name = 'vector'", e.Command.Connection)
+					e.Row.Item("idVector") = cmdNewID.ExecuteScalar
+				End Using
+				' Marks the row unchanged so a later Update does not send it again.
+				e.Row.AcceptChanges()
+			ElseIf e.StatementType = StatementType.Delete Then
+				e.Row.AcceptChanges()
+			End If
 		End If
 
 		If e.Status = UpdateStatus.ErrorsOccurred Then
@@ -158,7 +162,7 @@ Friend Module AppState
 		Dim strContent As String
 
 		Dim req As Net.HttpWebRequest
-		Dim resp As Net.HttpWebResponse
+		Dim resp As Net.HttpWebResponse = Nothing
 
 		Dim address As String = urlAddress
 
@@ -168,12 +172,18 @@ Friend Module AppState
 
 			resp = req.GetResponse()
 
-			Dim sr As New StreamReader(resp.GetResponseStream())
-			strContent = sr.ReadToEnd()
+			Using sr As New StreamReader(resp.GetResponseStream())
+				strContent = sr.ReadToEnd()
+			End Using
 
 		Catch
 
 			strContent = String.Empty
+
+		Finally
+
+			' The response is closed, or it keeps one of the few connections allowed per host.
+			If Not resp Is Nothing Then resp.Close()
 
 		End Try
 
@@ -275,6 +285,7 @@ Friend Module AppState
 			.GetTxtEbayID().Text = String.Empty
 			.ShowDialog()
 		End With
+		ebayMemberID.Dispose()
 	End Sub
 
 	''' <summary>

@@ -32,18 +32,30 @@ Public NotInheritable Class SqliteDataAccess
             'Add the right Sql for either insert or update mode
             Select Case insertMode
                 Case 0 'Insert Mode
+                    ' One value for each item of the list from startIndex on, as with a column count
                     cmdSQLite.CommandText = "INSERT INTO " & tableName & " VALUES("
+                    For intPos = startIndex To arrColumnList.Count
+                        cmdSQLite.CommandText &= "@Param" & intPos.ToString & ","
+                        cmdSQLite.Parameters.AddWithValue("@Param" & intPos.ToString, arrColumnList(intPos - 1))
+                    Next
+                    cmdSQLite.CommandText = cmdSQLite.CommandText.TrimEnd(","c) & ")"
                 Case 1 'Update mode
-                    cmdSQLite.CommandText = "INSERT INTO " & tableName & " SET " & startIndex.ToString & " = " & arrColumnList(0) & ";"
+                    ' startIndex is the index of the column that takes the first value
+                    Dim strColumn As String = ColumnName(cmdSQLite, tableName, startIndex)
+                    cmdSQLite.CommandText = "UPDATE " & tableName & " SET [" & strColumn & "] = @Param1;"
+                    cmdSQLite.Parameters.AddWithValue("@Param1", arrColumnList(0))
                 Case Else
                     cmdSQLite.CommandText = "INSERT INTO " & tableName & " VALUES("
                     If arrColumnList Is Nothing Then
+                        ' Without a list every column takes a null value
                         For intPos = startIndex To insertMode + startIndex - 1
                             cmdSQLite.CommandText &= "@Param" & intPos.ToString & ","
+                            cmdSQLite.Parameters.AddWithValue("@Param" & intPos.ToString, DBNull.Value)
                         Next
                     Else
                         For intPos = startIndex To insertMode + startIndex - 1
-                            cmdSQLite.CommandText &= "@Param" & intPos.ToString & " = " & arrColumnList(intPos - 1) & ","
+                            cmdSQLite.CommandText &= "@Param" & intPos.ToString & ","
+                            cmdSQLite.Parameters.AddWithValue("@Param" & intPos.ToString, arrColumnList(intPos - 1))
                         Next
                     End If
                     cmdSQLite.CommandText = cmdSQLite.CommandText.TrimEnd(","c) & ")"
@@ -56,8 +68,8 @@ Public NotInheritable Class SqliteDataAccess
             AppState.ShowError(ex.Message)
             Return False
         Finally
-            If Not sqlconn Is Nothing Then sqlconn = Nothing
-            If Not cmdSQLite Is Nothing Then cmdSQLite = Nothing
+            If Not sqlconn Is Nothing Then sqlconn.Dispose()
+            If Not cmdSQLite Is Nothing Then cmdSQLite.Dispose()
         End Try
     End Function
 
@@ -107,7 +119,11 @@ Public NotInheritable Class SqliteDataAccess
             connSQLite.ConnectionString = "Data Source=" & strDBLocation & ";Version=3;Password=" & AppState.ProgramPath & ";"
             connSQLite.Open()
             cmdSQLite = connSQLite.CreateCommand
-            cmdSQLite.CommandText = "UPDATE " & strTableName & " SET " & mode.ToString & " = " & colName & " WHERE Id = " & id.ToString
+            ' mode is the index of the column to set, and colName holds its new value
+            Dim strColumn As String = ColumnName(cmdSQLite, strTableName, mode)
+            cmdSQLite.CommandText = "UPDATE " & strTableName & " SET [" & strColumn & "] = @value WHERE Id = @id"
+            cmdSQLite.Parameters.AddWithValue("@value", colName)
+            cmdSQLite.Parameters.AddWithValue("@id", id)
             cmdSQLite.ExecuteNonQuery()
             cmdSQLite.Dispose()
             connSQLite.Close()
@@ -116,9 +132,19 @@ Public NotInheritable Class SqliteDataAccess
             AppState.ShowError(ex.Message)
             Return False
         Finally
-            If Not connSQLite Is Nothing Then connSQLite = Nothing
-            If Not cmdSQLite Is Nothing Then cmdSQLite = Nothing
+            If Not connSQLite Is Nothing Then connSQLite.Dispose()
+            If Not cmdSQLite Is Nothing Then cmdSQLite.Dispose()
         End Try
+    End Function
+
+    ''' <summary>
+    ''' The name of the table's column at a zero-based index, in the order that SELECT * gives.
+    ''' </summary>
+    Private Function ColumnName(ByVal cmdSQLite As SQLite.SQLiteCommand, ByVal tableName As String, ByVal index As Integer) As String
+        cmdSQLite.CommandText = "SELECT * FROM " & tableName & " LIMIT 0"
+        Using reader As Common.DbDataReader = cmdSQLite.ExecuteReader()
+            Return reader.GetName(index)
+        End Using
     End Function
 
 End Class

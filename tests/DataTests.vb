@@ -31,16 +31,23 @@ Public Class DataTests
         End Using
     End Sub
 
+    ' Every mode binds its values: a column count without a list gives nulls, with a list its
+    ' items from startIndex on, insert mode 0 the whole list, and update mode 1 sets the column at
+    ' index startIndex.
     <Fact>
-    Public Sub ExecuteCommandBatch_WithNoColumnList_LeavesItsParametersUnbound_AndShowsTheError()
+    Public Sub ExecuteCommandBatch_InsertsAndUpdatesThroughParameters()
         Using dir As New TempAppDirectory(), closer As New ModalCloser()
             Dim db As String = Path.Combine(dir.Path, "t.db")
             Scalar(db, "CREATE TABLE t (a TEXT, b TEXT)")
-            Assert.False(New SqliteDataAccess().ExecuteCommandBatch(Nothing, db, "t", 2, 1))
-            ' The SQL is well formed and has one parameter per column (else SQLite reports a syntax
-            ' error or a column count); the parameters have no values.
-            Assert.StartsWith("Must add values for the following parameters", Assert.Single(closer.Messages))
-            Assert.Equal(0L, Scalar(db, "SELECT COUNT(*) FROM t"))
+            Dim data As New SqliteDataAccess()
+            Assert.True(data.ExecuteCommandBatch(Nothing, db, "t", 2, 1))
+            Assert.True(data.ExecuteCommandBatch(New List(Of String) From {"x", "it's"}, db, "t", 2, 1))
+            Assert.True(data.ExecuteCommandBatch(New List(Of String) From {"p", "q"}, db, "t", 0, 1))
+            Assert.Equal("|;x|it's;p|q", Scalar(db, "SELECT group_concat(ifnull(a, '') || '|' || ifnull(b, ''), ';') FROM t"))
+            Assert.True(data.ExecuteCommandBatch(New List(Of String) From {"new"}, db, "t", 1, 1))
+            Assert.Equal(3L, Scalar(db, "SELECT COUNT(*) FROM t WHERE b = 'new'"))
+            Assert.Equal(0L, Scalar(db, "SELECT COUNT(*) FROM t WHERE a = 'new'"))
+            Assert.Empty(closer.Messages)
         End Using
     End Sub
 
@@ -72,15 +79,41 @@ Public Class DataTests
         End Using
     End Sub
 
+    ' A change that the database refuses is shown, and stays pending instead of being accepted.
     <Fact>
-    Public Sub UpdateRecord_NamesTheColumnByNumber_SoItsSqlFails()
+    Public Sub AdapterUpdate_KeepsARefusedInsertOrDeletePending_AndShowsTheError()
         Using dir As New TempAppDirectory(), closer As New ModalCloser()
             Dim db As String = Path.Combine(dir.Path, "t.db")
-            Scalar(db, "CREATE TABLE t (Id INTEGER, a TEXT)")
-            Scalar(db, "INSERT INTO t VALUES (1, 'old')")
-            Assert.False(New SqliteDataAccess().UpdateRecord(1, 1, "'new'", db, "t"))
-            Assert.Contains("syntax error", Assert.Single(closer.Messages))
-            Assert.Equal("old", Scalar(db, "SELECT a FROM t"))
+            Scalar(db, "CREATE TABLE vector (idVector INTEGER PRIMARY KEY AUTOINCREMENT, name TEXT, html TEXT NOT NULL)")
+            Scalar(db, "INSERT INTO vector (name, html) VALUES ('a', '<p>a</p>')")
+            Scalar(db, "CREATE TRIGGER keep BEFORE DELETE ON vector BEGIN SELECT RAISE(ABORT, 'kept'); END")
+            Dim dt As DataTable = Nothing
+            Dim adapter As SQLiteDataAdapter = Nothing
+            Call New SqliteDataAccess().FillDataTable("* FROM vector", dt, adapter, "idVector", db, "secret")
+            Dim row As DataRow = dt.NewRow()
+            row("idVector") = -1L
+            row("name") = "b"
+            dt.Rows.Add(row)
+            dt.Rows.Find(1L).Delete()
+            adapter.Update(dt)
+            Assert.Equal(2, closer.Messages.Count)
+            Assert.Equal(DataRowState.Added, row.RowState)
+            Assert.Equal(-1L, row("idVector"))
+            Assert.Equal(DataRowState.Deleted, dt.Rows(0).RowState)
+            Assert.Equal(1L, Scalar(db, "SELECT COUNT(*) FROM vector"))
+        End Using
+    End Sub
+
+    ' SettingsRecord's setters write this way: the column by its index, the value as given.
+    <Fact>
+    Public Sub UpdateRecord_SetsTheColumnAtTheIndex_OfThatRecordOnly()
+        Using dir As New TempAppDirectory(), closer As New ModalCloser()
+            Dim db As String = Path.Combine(dir.Path, "t.db")
+            Scalar(db, "CREATE TABLE t (Id INTEGER, a TEXT, b TEXT)")
+            Scalar(db, "INSERT INTO t VALUES (1, 'old', 'b1'), (2, 'old', 'b2')")
+            Assert.True(New SqliteDataAccess().UpdateRecord(1, 1, "it's new", db, "t"))
+            Assert.Empty(closer.Messages)
+            Assert.Equal("it's new|b1;old|b2", Scalar(db, "SELECT group_concat(a || '|' || b, ';') FROM t"))
         End Using
     End Sub
 

@@ -94,6 +94,13 @@ Namespace System.Data.SQLite
             End Get
         End Property
 
+        ' The same collection, typed so that callers have AddWithValue as with the original provider.
+        Public Shadows ReadOnly Property Parameters As Mds.SqliteParameterCollection
+            Get
+                Return _inner.Parameters
+            End Get
+        End Property
+
         Protected Overrides Function CreateDbParameter() As DbParameter
             Return _inner.CreateParameter()
         End Function
