@@ -402,8 +402,11 @@ Partial Public Class Form1
         ' through Save As.
         If AppState.Empty <> String.Empty Then
             Dim gCode As String = AppState.Editor.GetEditor.DocumentText
-            AppState.TryWriteText(gCode, AppState.Empty)
-            Me.DesignCode = gCode
+            ' The baseline moves only when the write succeeds, so a failed save still counts as
+            ' unsaved.
+            If AppState.TryWriteText(gCode, AppState.Empty) Then
+                Me.DesignCode = gCode
+            End If
         End If
     End Sub
 #Region "Menu File"
@@ -484,7 +487,8 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Returns False only when the user picks Cancel. Yes writes the file, No discards the changes.
+    ''' Returns False when the user picks Cancel, or picks Yes and the file cannot be written. Yes
+    ''' writes the file, No discards the changes.
     ''' Untitled documents (AppState.Empty empty) are never prompted for.
     ''' </summary>
     Private Function CheckSaveCode() As Boolean
@@ -496,7 +500,7 @@ Partial Public Class Form1
             If DesignCode <> sCheckCode Then
                 Select Case KryptonMessageBox.Show(StringResources.ResolveString(1783983941) & Path.GetFileName(AppState.Empty) & StringResources.ResolveString(1783983949), StringResources.ResolveString(1783982210), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                     Case Windows.Forms.DialogResult.Yes
-                        AppState.TryWriteText(sCheckCode, AppState.Empty)
+                        If Not AppState.TryWriteText(sCheckCode, AppState.Empty) Then Return False
                     Case Windows.Forms.DialogResult.Cancel
                         Return False
                 End Select

@@ -66,6 +66,33 @@ Public Class FormTests
                   End Sub)
     End Sub
 
+    ' A save that cannot write leaves the edits unsaved, so the next check prompts; Yes with a
+    ' write that fails again stops the caller (closing, New, Open) instead of dropping the edits.
+    <Fact>
+    Public Sub Form1_FailedSave_LeavesTheEditsUnsaved_AndStopsTheCaller()
+        Using dir As New TempAppDirectory(), closer As New ModalCloser()
+            AppState.Editor = New HtmlEditor
+            AppState.Editor.Editor = New HtmlEditor.RichTextBrowser With {.Ribbon = AppState.Editor}
+            Dim form As New Form1
+            Try
+                ' As OpenFile leaves it: the file's path and its text as the baseline.
+                AppState.Empty = Path.Combine(dir.Path, "nofolder", "ad.html")
+                GetType(Form1).GetField("DesignCode", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, "<p>as opened</p>")
+                form.SaveButton.Enabled = True
+                form.SaveButton.PerformClick()
+                Assert.Equal({"Error Writing File."}, closer.Messages)
+                closer.AnswerMessageBox(DialogResult.Yes)
+                Assert.False(CBool(GetType(Form1).GetMethod("CheckSaveCode", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, Nothing)))
+                Assert.Equal(3, closer.Messages.Count)
+                Assert.Equal("Error Writing File.", closer.Messages(2))
+            Finally
+                AppState.Empty = String.Empty
+                AppState.Editor = Nothing
+                form.Dispose()
+            End Try
+        End Using
+    End Sub
+
     ' Form1's Load ends in End (Environment.Exit) once its database message is answered, so the
     ' program runs as its own process, from a copy in a temporary folder. Mono's method trace shows
     ' when the first message box opens; nothing can answer it there, so the process is killed.
