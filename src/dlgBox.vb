@@ -22,7 +22,7 @@ Public Class dlgBox
         If selected_Box.ToLower.Contains(" with background:") Then
             If myColor <> String.Empty Then
 
-                selected_Box = selected_Box.Replace("background:#FFFFFF;", myColor)
+                selected_Box = selected_Box.Replace("background:#FFFFFF;", "background:" & myColor & ";")
 
             Else
 
@@ -41,7 +41,7 @@ Public Class dlgBox
         'Border
         Dim borderColor As String = AppState.ColorToHtml(btnBorderColor.SelectedColor)
         'if border color is present
-        If borderColor <> String.Empty Then selected_Box = selected_Box.Replace("border:#000000", borderColor)
+        If borderColor <> String.Empty Then selected_Box = selected_Box.Replace("border:#000000", "border:" & borderColor)
         'border width
         selected_Box = selected_Box.Replace(StringResources.ResolveString(1783974977), nudBorderWidth.Value.ToString & "px")
         'border style
@@ -247,7 +247,6 @@ Public Class dlgBox
             Dim bstartBoxEcolorWt As Integer = mystring.ToLower.IndexOf("cellpadding="" ")
 
             If bstartBoxEcolorWt <> -1 Then
-                bstartBoxEcolorWt += +1
                 Dim bendBoxEwcolor As Integer = InStr(bstartBoxEcolorWt, mystring, StringResources.ResolveString(1783975377), CompareMethod.Binary)
                 Dim CuYabc As String = mystring.Substring(bstartBoxEcolorWt, bendBoxEwcolor - bstartBoxEcolorWt)
                 mystring = mystring.Replace(CuYabc, StringResources.ResolveString(1783975348))
@@ -269,10 +268,11 @@ Public Class dlgBox
 
         Try
 
-            Dim bstartBoxEcolorWt As Integer = mystring.ToLower.IndexOf("&lt;td valign=""&gt;")
+            ' The same marker that Load cuts the td opening out with, so it stands at index 0
+            Dim bstartBoxEcolorWt As Integer = mystring.ToLower.IndexOf("&lt;td valign=")
             If bstartBoxEcolorWt <> -1 Then
                 'Let's get cellpadding start
-                Dim cbPaddingStart As Integer = InStr(bstartBoxEcolorWt, mystring, StringResources.ResolveString(1783975786), CompareMethod.Binary)
+                Dim cbPaddingStart As Integer = InStr(bstartBoxEcolorWt + 1, mystring, StringResources.ResolveString(1783975786), CompareMethod.Binary)
                 Dim cbPaddingUend As Integer = InStr(cbPaddingStart, mystring, "px", CompareMethod.Binary)
                 ' The -1 turns InStr's one-based px position into a zero-based end. Example:
                 ' marker at zero-based 30 and px at 34 give start 31, end 35 and length 3, so the

@@ -139,12 +139,13 @@ Public Class dlgCustomizeBackgrounds
     Private Sub TransferSelectedHTML(ByVal text As String)
         Dim pos1 As Integer = text.IndexOf(BG_COLOR_1.Replace("*", String.Empty))
         Dim remains As String = text.Substring(0, pos1)
-        Dim startPos As Integer = remains.LastIndexOf(vbCrLf)
+        ' With no CRLF before the marker, the snippet starts at the beginning of the text.
+        Dim startPos As Integer = Math.Max(remains.LastIndexOf(vbCrLf), 0)
         Dim pos2 As Integer = text.Substring(pos1).IndexOf("<td>")
-        ' The snippet runs from the last CRLF before the marker through the "<" of the first
-        ' "<td>" after it. For example, startPos 10, pos1 40 and pos2 25 give length 30 + 25 + 1 =
-        ' 56, covering indices 10 to 65.
-        Dim code As String = text.Substring(startPos, remains.Length - startPos + pos2 + 1)
+        ' The snippet runs from the last CRLF before the marker through the first "<td>" after
+        ' it, the cell tag that Apply gives its background. For example, startPos 10, pos1 40 and
+        ' pos2 25 give length 30 + 25 + 4 = 59, covering indices 10 to 68.
+        Dim code As String = text.Substring(startPos, remains.Length - startPos + pos2 + "<td>".Length)
         items.Add(code)
         ' Skipping 12 characters past the marker's start keeps the same marker from being found
         ' again. There is one level of recursion per cell.
@@ -183,6 +184,7 @@ Public Class dlgCustomizeBackgrounds
                             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                                 row.Cells(1).Value = .ColorTextBox.Text
                             End If
+                            .Dispose()
                         End With
                     End If
                 Case 4
@@ -194,6 +196,7 @@ Public Class dlgCustomizeBackgrounds
                             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                                 row.Cells(3).Value = .ColorTextBox.Text
                             End If
+                            .Dispose()
                         End With
                     End If
                 Case 6
@@ -205,6 +208,7 @@ Public Class dlgCustomizeBackgrounds
                         If .ShowDialog = Windows.Forms.DialogResult.OK Then
                             row.Cells(5).Value = .UrlTextBox.Text.Trim
                         End If
+                        .Dispose()
                     End With
             End Select
         End If

@@ -95,6 +95,14 @@ Public Class dlgEditInserts
 				End If
 				'Take the name value and Update the Insert Tag if needed.
 				If Not drInsert Is Nothing Then
+					' A name that another row holds is refused, as in dlgCreateInsert, and the old
+					' name is put back.
+					Dim drSameName As DataRow = drInsert.Table.Rows.Find(txtName.Text.Trim)
+					If drSameName IsNot Nothing AndAlso drSameName IsNot drInsert Then
+						ComponentFactory.Krypton.Toolkit.KryptonMessageBox.Show("Insert name already exists. Please try another one.", AppState.AppCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+						txtName.Text = lbInserts.SelectedItem.ToString
+						Exit Sub
+					End If
 					' Column 1 is the key Rows.Find searches by, so the list entry must be renamed
 					' too, or later lookups by SelectedItem find nothing.
 					drInsert.Item(1) = txtName.Text.Trim

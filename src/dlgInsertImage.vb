@@ -14,10 +14,10 @@ Public Class dlgInsertImage
         'insert link if needed
         If UrlTextBox.Text.ToLower.Contains("[link]") Then
             Dim _temp As String = AppState.DownloadText(UrlTextBox.Text.Trim)
-            ' An empty download leaves the URL as typed.
+            ' An empty download, or one that names no address, leaves the URL as typed.
             If _temp <> String.Empty Then
                 _temp = HS_URL(_temp)
-                UrlTextBox.Text = _temp
+                If _temp <> String.Empty Then UrlTextBox.Text = _temp
             End If
         End If
 

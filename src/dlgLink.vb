@@ -31,16 +31,20 @@ Public Class dlgLink
     Private Sub SetTextURL(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLinkType.SelectedIndexChanged
         If _mLoaded = True Then
             Dim _Protocol As String = cmbLinkType.Text
-            ' Anchor gets no colon; other types append one, e.g. "Email" gives "Email:".
-            If _Protocol <> "Anchor" Then
-                _Protocol = _Protocol + ":"
+            ' Link gets the web scheme and Email the mail scheme, the prefixes checked below;
+            ' Anchor keeps its name.
+            If _Protocol = "Link" Then
+                _Protocol = "http://"
+            ElseIf _Protocol = "Email" Then
+                _Protocol = "mailto:"
             End If
+            ' Only the leading prefix is swapped.
             If txtURL.Text.StartsWith("Anchor") Then
-                txtURL.Text = txtURL.Text.Replace("Anchor", _Protocol)
+                txtURL.Text = _Protocol & txtURL.Text.Substring("Anchor".Length)
             ElseIf txtURL.Text.StartsWith("http://") Then
-                txtURL.Text = txtURL.Text.Replace("http://", _Protocol)
+                txtURL.Text = _Protocol & txtURL.Text.Substring("http://".Length)
             ElseIf txtURL.Text.StartsWith("mailto:") Then
-                txtURL.Text = txtURL.Text.Replace("mailto:", _Protocol)
+                txtURL.Text = _Protocol & txtURL.Text.Substring("mailto:".Length)
             Else
                 ' Text without a known prefix is discarded and replaced by the bare prefix.
                 txtURL.Text = _Protocol

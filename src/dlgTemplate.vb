@@ -12,15 +12,15 @@ Public Class dlgTemplate
                 If strhtml.Contains("<!-- Ebay Template Start -->") Then
                     Dim templateParts() As String
                     templateParts = Split(strhtml, "<!-- Ebay Template Start -->")
-                    ' Keeps only the text after the second start marker, so a page that contains
-                    ' the marker must contain it at least twice.
-                    strhtml = templateParts(2)
+                    ' Keeps only the text after the second start marker, or after the only one.
+                    strhtml = templateParts(Math.Min(2, templateParts.Length - 1))
                 End If
                 AppState.Editor._domDocument.write(strhtml)
                 AppState.Editor._domDocument.close()
                 buttonEnabler()
                 My.Forms.Form1.Text = AppState.Editor.Editor.StatusText
             End If
+            AppState.FreeTemplatesDialog.Dispose()
             AppState.FreeTemplatesDialog = Nothing
         ElseIf rdbHTML.Checked Then
             Dim opfile As New OpenFileDialog
@@ -37,7 +37,7 @@ Public Class dlgTemplate
                     My.Forms.Form1.OnRadioButton.Checked = True
                     ' Files picked from inside Templates are not copied again; the path check
                     ' ignores case.
-                    If Not Path.GetDirectoryName(.FileName).ToLower = AppState.AppDirectory.ToLower & "\Templates" Then
+                    If Not Path.GetDirectoryName(.FileName).ToLower = (AppState.AppDirectory & "\Templates").ToLower Then
                         Dim cFileName As String = Path.GetFileName(.FileName)
                         ' A file of the same name already in Templates is never overwritten.
                         If Not File.Exists(AppState.AppDirectory & "\Templates\" & cFileName) Then

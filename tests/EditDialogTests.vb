@@ -23,22 +23,21 @@ Public Class EditDialogTests
             Assert.Equal("http://", dlg.GetUrlTextBox.Text)
             closer.Answer(Of dlgLink)(
                 Sub(d)
+                    ' Each type swaps the prefix that the one before it wrote, and keeps the address.
                     d.GetUrlTextBox.Text = "http://example.com"
-                    d.GetLinkTypeCombo.SelectedIndex = 1
-                    seen.Add(d.GetUrlTextBox.Text)
-                    d.GetUrlTextBox.Text = "mailto:me@example.com"
+                    For Each index As Integer In {1, 0, 2, 1}
+                        d.GetLinkTypeCombo.SelectedIndex = index
+                        seen.Add(d.GetUrlTextBox.Text)
+                    Next
+                    ' Text without a known prefix gives way to the bare prefix.
+                    d.GetUrlTextBox.Text = "example.org"
                     d.GetLinkTypeCombo.SelectedIndex = 0
-                    seen.Add(d.GetUrlTextBox.Text)
-                    ' "Link:" is no known prefix, so the text gives way to the bare prefix.
-                    d.GetLinkTypeCombo.SelectedIndex = 2
-                    seen.Add(d.GetUrlTextBox.Text)
-                    d.GetLinkTypeCombo.SelectedIndex = 1
                     seen.Add(d.GetUrlTextBox.Text)
                     d.OK_Button.PerformClick()
                 End Sub)
             Assert.Equal(DialogResult.OK, dlg.ShowDialog())
-            Assert.Equal({"Email:example.com", "Link:me@example.com", "Anchor", "Email:"}, seen)
-            Assert.Equal("Email:", dlg.GetUrlTextBox.Text)
+            Assert.Equal({"mailto:example.com", "http://example.com", "Anchorexample.com", "mailto:example.com", "http://"}, seen)
+            Assert.Equal("http://", dlg.GetUrlTextBox.Text)
         End Using
     End Sub
 
@@ -96,12 +95,13 @@ Public Class EditDialogTests
 
     ''' <summary>
     ''' An address holding "[LINK]" is fetched; the page names the real address after its own
-    ''' "[LINK]". A failed fetch leaves the address as typed.
+    ''' "[LINK]". A failed fetch, or a page that names none, leaves the address as typed.
     ''' </summary>
     <Theory>
-    <InlineData(200, "http://example.com/pic.jpg")>
-    <InlineData(404, "")>
-    Public Sub InsertImageOkReplacesALinkAddressByTheOneItsPageNames(ByVal status As Integer, ByVal expected As String)
+    <InlineData(200, "<a href=[LINK]""http://example.com/pic.jpg"" >see</a>", "http://example.com/pic.jpg")>
+    <InlineData(404, "<a href=[LINK]""http://example.com/pic.jpg"" >see</a>", "")>
+    <InlineData(200, "<p>no address</p>", "")>
+    Public Sub InsertImageOkReplacesALinkAddressByTheOneItsPageNames(ByVal status As Integer, ByVal page As String, ByVal expected As String)
         Dim port As Integer
         Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         probe.Start()
@@ -116,7 +116,7 @@ Public Class EditDialogTests
                 Sub(ar)
                     Dim ctx = listener.EndGetContext(ar)
                     ctx.Response.StatusCode = status
-                    Dim body = Text.Encoding.UTF8.GetBytes("<a href=[LINK]""http://example.com/pic.jpg"" >see</a>")
+                    Dim body = Text.Encoding.UTF8.GetBytes(page)
                     ctx.Response.OutputStream.Write(body, 0, body.Length)
                     ctx.Response.Close()
                 End Sub, Nothing)
@@ -131,6 +131,35 @@ Public Class EditDialogTests
                 Assert.Equal(expected, dlg.UrlTextBox.Text)
                 Assert.EndsWith("src=""" & expected & """ />", dlg.ResultHtml)
             End Using
+        End Using
+    End Sub
+
+#End Region
+
+#Region " dlgBox "
+
+    ''' <summary>
+    ''' A box as PropertiesToolStripMenuItem_Click hands it over: the table with the default border
+    ''' and background, its width after "cellpadding=" " up to marker 1783975377, the end of the box
+    ''' at marker 1783974964, then the td opening with its padding after 1783975786.
+    ''' </summary>
+    <Fact>
+    Public Sub BoxOkWritesTheChosenColoursAndWidthIntoTheTemplate()
+        Using closer As New ModalCloser()
+            Dim dlg As New dlgBox
+            dlg._sourceTag = "box1"
+            dlg._templateText = "<table style=""border:#000000 1px; background:#FFFFFF;"" with background: cellpadding="" 30" & H(1783975377) & H(1783974964) &
+                "&lt;td valign=top " & H(1783975786) & ";5px" & H(1783974964) & "</table>"
+            closer.Answer(Of dlgBox)(
+                Sub(d)
+                    d.btnBorderColor.SelectedColor = Color.FromArgb(0, 0, 255)
+                    d.btnBackColor.SelectedColor = Color.FromArgb(255, 0, 0)
+                    d.nudBoxWidth.Value = 450
+                    d.OK_Button.PerformClick()
+                End Sub)
+            Assert.Equal(DialogResult.OK, dlg.ShowDialog())
+            Assert.Contains("<table style=""border:#0000FF 1px; background:#FF0000;"" with background: " & H(1783975331) & "450px", dlg._templateText)
+            Assert.Empty(closer.Messages)
         End Using
     End Sub
 
@@ -155,12 +184,12 @@ Public Class EditDialogTests
     ''' A template cell on a line of its own: the label after markers 1783974467 and 1783986030,
     ''' the background colour after 1783984260 (TakeValue steps one character into its delimiter
     ''' 1783975786, so the delimiter's tail leads the colour), the border colour in cell c1 and the
-    ''' background image in cell c2, and marker 1783984311 that the dialog looks for.
+    ''' background image in cell c2, and marker 1783984311 that the dialog looks for, then the cell
+    ''' tag itself.
     ''' </summary>
     Private Shared Function Cell(ByVal label As String, ByVal background As String, ByVal border As String, ByVal image As String) As String
         Dim d As String = H(1783975786)
-        Return "<td>" &
-            If(border Is Nothing, "", "<td id=""c1"">" & border & d & " ") &
+        Return If(border Is Nothing, "", "<td id=""c1"">" & border & d & " ") &
             If(image Is Nothing, "", "<td id=""c2"">" & image & d & " ") &
             H(1783974467) & H(1783986030) & label & d & " " &
             If(background Is Nothing, "", H(1783984260) & d & background & d & " ") &
@@ -177,12 +206,15 @@ Public Class EditDialogTests
             Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
     End Sub
 
-    <Fact>
-    Public Sub BackgroundsGridListsTheTemplateCells()
+    ' Lines may also end in a bare line feed, which leaves the first cell with no CRLF before it.
+    <Theory>
+    <InlineData(vbCrLf)>
+    <InlineData(vbLf)>
+    Public Sub BackgroundsGridListsTheTemplateCells(ByVal lineEnd As String)
         Using closer As New ModalCloser()
             AppState.FreeTemplatesDialog = Nothing
             Dim dlg As New dlgCustomizeBackgrounds
-            dlg._htmlContent = Template(Cell("Header", "#FF0000", "#00FF00", Nothing), Cell("Footer", Nothing, Nothing, "http://example.com/bg.jpg"))
+            dlg._htmlContent = Template(Cell("Header", "#FF0000", "#00FF00", Nothing), Cell("Footer", Nothing, Nothing, "http://example.com/bg.jpg")).Replace(vbCrLf, lineEnd)
             Dim rows As New List(Of String)
             closer.Answer(Of dlgCustomizeBackgrounds)(
                 Sub(d)
@@ -244,7 +276,7 @@ Public Class EditDialogTests
                 Assert.Equal({"#FFFF00", "#0000FF", "example.com/"}, {row.Cells(1).Value, row.Cells(3).Value, row.Cells(5).Value})
 
                 dlg.ApplyButton.PerformClick()
-                Dim expected As String = html.Replace("<td><td id=""c1"">#00FF00", "<td background=""example.com/""><td id=""c1"">#0000FF").Replace(H(1783984311), "#FFFF00")
+                Dim expected As String = html.Replace("<td id=""c1"">#00FF00", "<td id=""c1"">#0000FF").Replace(H(1783984311) & "<td>", "#FFFF00<td background=""example.com/"">")
                 Assert.Equal({expected}, doc.Written)
                 dlg.CancelButton.PerformClick()
                 Assert.Equal({expected, html}, doc.Written)

@@ -167,6 +167,23 @@ Public Class InsertsTests
     End Sub
 
     <Fact>
+    Public Sub EditInsertsRefusesARenameToATakenName()
+        Using dir As New TempAppDirectory(), closer As New ModalCloser()
+            Dim db = NewInserts(dir, "One", "Two")
+            Dim dlg = ShowEditInserts()
+            dlg.lbInserts.SelectedIndex = 1
+            dlg.txtName.Focus()
+            dlg.txtName.Text = "One"
+            dlg.lbInserts.Focus()
+            Assert.Equal({"Insert name already exists. Please try another one."}, closer.Messages)
+            Assert.Equal("Two", dlg.txtName.Text)
+            Assert.Equal({"One", "Two"}, dlg.lbInserts.Items.Cast(Of String)())
+            dlg.OK_Button.PerformClick()
+            Assert.Equal({"One=<p>One</p>", "Two=<p>Two</p>"}, Stored(db))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EditInsertsCancelRollsBackRenameAndDelete()
         Using dir As New TempAppDirectory(), closer As New ModalCloser()
             Dim db = NewInserts(dir, "One", "Two")
