@@ -38,7 +38,10 @@ Public NotInheritable Class FindingComboBox
 		If e.Index > -1 Then
 			itemText = Items(e.Index).ToString()
 			g = ComboBox.CreateGraphics()
-			itemSize = g.MeasureString(itemText, New Font(itemText, Me.Font.Size))
+			Using measureFont As New Font(itemText, Me.Font.Size)
+				itemSize = g.MeasureString(itemText, measureFont)
+			End Using
+			g.Dispose()
 			e.ItemWidth = CInt(Fix(itemSize.Width))
 			If e.ItemWidth > MaxItemWidth Then MaxItemWidth = e.ItemWidth
 			e.ItemHeight = CInt(Fix(itemSize.Height))
@@ -60,6 +63,7 @@ Public NotInheritable Class FindingComboBox
 			Else
 				e.Graphics.DrawString(itemText, itemFont, SystemBrushes.HighlightText, itemBounds)
 			End If
+			itemFont.Dispose()
 		End If
 	End Sub
 

@@ -93,8 +93,11 @@ Partial Public NotInheritable Class HtmlEditor
         ' Skipped while the box has focus, so a size the user is typing is not overwritten.
         If cmbFontSize.Focused Then Exit Sub
 
-        ' CByte throws if the command value is not a whole number from 0 to 255.
-        Dim Size As Byte = CByte(CallByName(Editor.Document.DomDocument, StringResources.ResolveString(1783986363), CallType.Get, StringResources.ResolveString(1783986387)).ToString())
+        ' A selection over several sizes gives no value, and the box is left as it is. CByte
+        ' throws if the command value is not a whole number from 0 to 255.
+        Dim sizeValue As Object = CallByName(Editor.Document.DomDocument, StringResources.ResolveString(1783986363), CallType.Get, StringResources.ResolveString(1783986387))
+        If sizeValue Is Nothing Then Exit Sub
+        Dim Size As Byte = CByte(sizeValue.ToString())
         If Size.ToString <> cmbFontSize.Text Then
             cmbFontSize.SelectedIndex = cmbFontSize.FindString(Size.ToString())
         End If
@@ -141,9 +144,8 @@ Partial Public NotInheritable Class HtmlEditor
     Private Sub SetBodyBackground(ByVal HtmlColor As Color)
 
         If Editor.Document IsNot Nothing AndAlso Editor.Document.Body IsNot Nothing Then
-            ' Color.Name gives a known name such as Red for named colours and an eight-digit ARGB
-            ' hex string for others.
-            Editor.Document.Body.Style = String.Format(StringResources.ResolveString(1783986370), HtmlColor.Name)
+            ' An HTML colour: a known name such as Red for named colours and #RRGGBB for others.
+            Editor.Document.Body.Style = String.Format(StringResources.ResolveString(1783986370), AppState.ColorToHtml(HtmlColor))
         End If
 
     End Sub
@@ -159,7 +161,10 @@ Partial Public NotInheritable Class HtmlEditor
             Return Color.Black
         End If
 
-        Return ParseColor(CallByName(Editor.Document.DomDocument, StringResources.ResolveString(1783986363), CallType.Get, StringResources.ResolveString(1783986430)).ToString())
+        ' A selection in several colours gives no value, and reports black too.
+        Dim colorValue As Object = CallByName(Editor.Document.DomDocument, StringResources.ResolveString(1783986363), CallType.Get, StringResources.ResolveString(1783986430))
+        If colorValue Is Nothing Then Return Color.Black
+        Return ParseColor(colorValue.ToString())
 
     End Function
 
@@ -185,7 +190,10 @@ Partial Public NotInheritable Class HtmlEditor
             Return Color.White
         End If
 
-        Return ParseColor(CallByName(Editor.Document.DomDocument, StringResources.ResolveString(1783986363), CallType.Get, StringResources.ResolveString(1783986184)).ToString())
+        ' A selection over several back colours gives no value, and reports white too.
+        Dim colorValue As Object = CallByName(Editor.Document.DomDocument, StringResources.ResolveString(1783986363), CallType.Get, StringResources.ResolveString(1783986184))
+        If colorValue Is Nothing Then Return Color.White
+        Return ParseColor(colorValue.ToString())
 
     End Function
 
@@ -313,8 +321,12 @@ Partial Public NotInheritable Class HtmlEditor
             Return Nothing
         End If
 
-        ' New FontFamily throws ArgumentException when the name is not an installed font.
-        Return New FontFamily(s)
+        ' A name that is not an installed font, or a list of names, also gives Nothing.
+        Try
+            Return New FontFamily(s)
+        Catch ex As ArgumentException
+            Return Nothing
+        End Try
 
     End Function
 
@@ -564,6 +576,7 @@ Partial Public NotInheritable Class HtmlEditor
                     End If
                     .Close()
                 End If
+                .Dispose()
             End With
         Catch ex As Exception
             ' Any COM or cast failure in the dialog flow is shown as a message rather than
@@ -610,11 +623,14 @@ Partial Public NotInheritable Class HtmlEditor
         With imageDialog
             If .ShowDialog() = DialogResult.OK Then
                 textRange = TryCast(CallByName(CallByName(Editor.Document.DomDocument, StringResources.ResolveString(1783972912), CallType.Get), StringResources.ResolveString(1783972896), CallType.Get), IHTMLTxtRange)
-                textRange.pasteHTML(.ResultHtml)
-                ' collapse(False) moves the range to its end, and select() puts the caret after
-                ' the pasted HTML so typing continues past it.
-                textRange.collapse(False)
-                textRange.select()
+                ' A selected control gives no text range, and nothing is pasted.
+                If textRange IsNot Nothing Then
+                    textRange.pasteHTML(.ResultHtml)
+                    ' collapse(False) moves the range to its end, and select() puts the caret after
+                    ' the pasted HTML so typing continues past it.
+                    textRange.collapse(False)
+                    textRange.select()
+                End If
                 .Close()
             End If
         End With
@@ -1050,6 +1066,8 @@ Partial Public NotInheritable Class HtmlEditor
 
     Private Sub InsertHtml(ByVal html As String)
         Dim textRange As IHTMLTxtRange = TryCast(CallByName(CallByName(Editor.Document.DomDocument, StringResources.ResolveString(1783972912), CallType.Get), StringResources.ResolveString(1783972896), CallType.Get), IHTMLTxtRange)
+        ' A selected control gives no text range, and nothing is pasted.
+        If textRange Is Nothing Then Exit Sub
         textRange.pasteHTML(html)
         ' Collapsing to the end and selecting leaves the caret after the inserted HTML.
         textRange.collapse(False)
@@ -1088,7 +1106,7 @@ Partial Public NotInheritable Class HtmlEditor
                     End If
                 End With
 
-            ElseIf td.commonParentElement().id.StartsWith(StringResources.ResolveString(1783986740)) Then ' TextArea
+            ElseIf If(td.commonParentElement().id, String.Empty).StartsWith(StringResources.ResolveString(1783986740)) Then ' TextArea
 
                 Dim box As New _Ebay_Ad_Maker.dlgBox
                 With box

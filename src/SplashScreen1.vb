@@ -11,10 +11,11 @@ Public NotInheritable Class SplashScreen1
     Private Sub _DrawGradiant(ByVal color1 As Color, ByVal color2 As Color, ByVal mode As Drawing2D.LinearGradientMode)
 
         Dim rect As New RectangleF(0, 0, Me.Panel2.Width, Me.Panel2.Height)
-        Dim gbrush As New LinearGradientBrush(rect, color1, color2, LinearGradientMode.Vertical)
+        Dim gbrush As New LinearGradientBrush(rect, color1, color2, mode)
         Dim g As Graphics = Me.Panel2.CreateGraphics()
         g.FillRectangle(gbrush, rect)
         g.Dispose()
+        gbrush.Dispose()
     End Sub
     Private Sub _DrawInvoiceName(ByVal copyrights As String, ByVal invoicename As Color, ByVal userinfo As Color, ByVal mode As Drawing2D.LinearGradientMode)
 
@@ -24,6 +25,8 @@ Public NotInheritable Class SplashScreen1
         Dim font As New Font("Verdana", 12.0, FontStyle.Regular, GraphicsUnit.Pixel)
         g.DrawString(copyrights, font, gbrush, 52, 70)
         g.Dispose()
+        font.Dispose()
+        gbrush.Dispose()
     End Sub
     Private Sub _DrawImageeasyScreen(ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim bm As Bitmap = ResourceImages.GetBitmap14()
