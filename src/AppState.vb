@@ -7,8 +7,8 @@ Friend Module AppState
 
 #Region " Paths Being Used "
 
-	Public ProgramPath As String
-	Public Empty As String = String.Empty
+	Public DatabasePassword As String
+	Public CurrentFilePath As String = String.Empty
 	' Used all over the application as the caption of message boxes
 	Public AppCaption As String = My.Application.Info.Title & " - " & My.Application.Info.Version.ToString
 	' The application startup path
@@ -18,7 +18,7 @@ Friend Module AppState
 #Region " Global Status Bags "
 
 	Public IsInitialized As Boolean = False
-	Public IsBusy As Boolean = False
+	Public IsEditorReady As Boolean = False
 
 	Public Editor As HtmlEditor
 	Public DataAccess As SqliteDataAccess
@@ -41,7 +41,7 @@ Friend Module AppState
 	Public BuiltinsTable As DataTable = Nothing
 	Public WithEvents daBuiltins As SQLiteDataAdapter = Nothing
 
-	Friend _isReady As Boolean = True
+	Friend IsEditingEnabled As Boolean = True
 
 	Public Function GetSettingsAdapter() As SQLiteDataAdapter
 		Return daSettings
@@ -72,13 +72,13 @@ Friend Module AppState
 #Region " Common Functions Used Throughout the Application "
 
 	''' <summary>
-	''' The handler is never removed. Attaching twice to one adapter runs initRowUpdate twice per
+	''' The handler is never removed. Attaching twice to one adapter runs HandleRowUpdated twice per
 	''' row.
 	''' </summary>
-	Public Sub AttachRowUpdated(ByRef daUsage As SQLiteDataAdapter)
+	Public Sub AttachRowUpdated(ByRef adapter As SQLiteDataAdapter)
 
-		AddHandler daUsage.RowUpdated, Sub(ByVal sender As System.Object, ByVal e As System.Data.Common.RowUpdatedEventArgs)
-										   initRowUpdate(e)
+		AddHandler adapter.RowUpdated, Sub(ByVal sender As System.Object, ByVal e As System.Data.Common.RowUpdatedEventArgs)
+										   HandleRowUpdated(e)
 									   End Sub
 
 	End Sub
@@ -87,7 +87,7 @@ Friend Module AppState
 	''' Every insert through an attached adapter is assumed to target the vector table and to have
 	''' an idVector column. The new key is read from sqlite_sequence.
 	''' </summary>
-	Private Sub initRowUpdate(ByVal e As System.Data.Common.RowUpdatedEventArgs)
+	Private Sub HandleRowUpdated(ByVal e As System.Data.Common.RowUpdatedEventArgs)
 
 		' Only a change that was stored gets its key and is accepted; a failed one stays pending.
 		If e.Status <> UpdateStatus.ErrorsOccurred Then
@@ -104,7 +104,7 @@ Friend Module AppState
 
 		If e.Status = UpdateStatus.ErrorsOccurred Then
 			e.Row.RowError = e.Errors.Message
-			KryptonMessageBox.Show(CStr(e.Errors.ToString), AppCaption, MessageBoxButtons.OK, MessageBoxIcon.Error)
+			KryptonMessageBox.Show(e.Errors.ToString, AppCaption, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			' Skipping lets Update go on with the remaining rows instead of throwing.
 			e.Status = UpdateStatus.SkipCurrentRow
 		End If
@@ -164,9 +164,7 @@ Friend Module AppState
 		Dim req As Net.HttpWebRequest
 		Dim resp As Net.HttpWebResponse = Nothing
 
-		Dim address As String = urlAddress
-
-		req = Net.WebRequest.Create(address)
+		req = Net.WebRequest.Create(urlAddress)
 
 		Try
 
@@ -336,20 +334,20 @@ Friend Module AppState
 
 	End Function
 
-	Public Function MatchesPattern(ByVal urlAddress As String) As Boolean
+	Public Function IsValidUrl(ByVal urlAddress As String) As Boolean
 
 		Dim validated As Boolean = False
 
 		Try
 
-			Dim HotSpotsMatches As Match
+			Dim urlMatch As Match
 			' An optional http or https prefix, a host, lowercase endings of 2 to 4 letters and an
 			' optional trailing slash. "example.com/" matches; "example.com/page" and
 			' "EXAMPLE.COM" do not.
-			Dim HotSpotsRegex As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("^(https?://)?(?:[-\w.]+)(\.[a-z]{2,4})+/?$")
-			HotSpotsMatches = HotSpotsRegex.Match(urlAddress)
+			Dim urlRegex As New Regex("^(https?://)?(?:[-\w.]+)(\.[a-z]{2,4})+/?$")
+			urlMatch = urlRegex.Match(urlAddress)
 
-			If HotSpotsMatches.Success = True Then
+			If urlMatch.Success = True Then
 
 				validated = True
 

@@ -76,7 +76,7 @@ Partial Public Class Form1
                 al = AppState.GetSettingsAdapter()
                 ' The table is filled first so that NewRow gets the real column set; indexes 1 to
                 ' 20 must exist in that schema.
-                AppState.DataAccess.FillDataTable(StringResources.ResolveString(1783983749), AppState.SettingsTable, al, StringResources.ResolveString(1783983825), AppState.AppDirectory & StringResources.ResolveString(1783983761), AppState.ProgramPath)
+                AppState.DataAccess.FillDataTable(StringResources.ResolveString(1783983749), AppState.SettingsTable, al, StringResources.ResolveString(1783983825), AppState.AppDirectory & StringResources.ResolveString(1783983761), AppState.DatabasePassword)
                 ' The adapter that filled the table is stored back so the Update below uses it.
                 AppState.SetSettingsAdapter(al)
                 Dim m_Row As DataRow
@@ -146,14 +146,14 @@ Partial Public Class Form1
         Try
             'Test connection with database
 
-            AppState.ProgramPath = StringResources.ResolveString(1783983698)
+            AppState.DatabasePassword = StringResources.ResolveString(1783983698)
             ' A missing file builds and fills the settings table inside CreateDatabase; an
             ' existing one is only loaded.
             If Not System.IO.File.Exists(AppState.AppDirectory & StringResources.ResolveString(1783983761)) Then
                 CreateDatabase()
             Else
                 adapter = AppState.GetSettingsAdapter()
-                AppState.DataAccess.FillDataTable(StringResources.ResolveString(1783983749), AppState.SettingsTable, adapter, StringResources.ResolveString(1783983825), AppState.AppDirectory & StringResources.ResolveString(1783983761), AppState.ProgramPath)
+                AppState.DataAccess.FillDataTable(StringResources.ResolveString(1783983749), AppState.SettingsTable, adapter, StringResources.ResolveString(1783983825), AppState.AppDirectory & StringResources.ResolveString(1783983761), AppState.DatabasePassword)
                 AppState.SetSettingsAdapter(adapter)
             End If
             AppState.Settings = New SettingsRecord
@@ -223,10 +223,10 @@ Partial Public Class Form1
             ' Inserts and builtins load after the window is shown at low opacity, inside the same
             ' Try, so a failure here also ends the program.
             adapter = AppState.GetInsertsAdapter()
-            AppState.DataAccess.FillDataTable(StringResources.ResolveString(1783983796), AppState.InsertsTable, adapter, StringResources.ResolveString(1783983825), AppState.AppDirectory & StringResources.ResolveString(1783983761), AppState.ProgramPath)
+            AppState.DataAccess.FillDataTable(StringResources.ResolveString(1783983796), AppState.InsertsTable, adapter, StringResources.ResolveString(1783983825), AppState.AppDirectory & StringResources.ResolveString(1783983761), AppState.DatabasePassword)
             AppState.SetInsertsAdapter(adapter)
             adapter = AppState.GetBuiltinsAdapter()
-            AppState.DataAccess.FillDataTable(StringResources.ResolveString(1783983778), AppState.BuiltinsTable, adapter, StringResources.ResolveString(1783983825), AppState.AppDirectory & StringResources.ResolveString(1783983761), AppState.ProgramPath)
+            AppState.DataAccess.FillDataTable(StringResources.ResolveString(1783983778), AppState.BuiltinsTable, adapter, StringResources.ResolveString(1783983825), AppState.AppDirectory & StringResources.ResolveString(1783983761), AppState.DatabasePassword)
             AppState.SetBuiltinsAdapter(adapter)
 
         Catch ex As Exception
@@ -336,14 +336,14 @@ Partial Public Class Form1
         ' On OK the document becomes untitled with an empty baseline, so Save stays off and
         ' CheckSaveCode stops prompting until a file is opened or saved.
         If bAnsweer Then
-            AppState.Empty = String.Empty
+            AppState.CurrentFilePath = String.Empty
             Me.Text = AppState.AppCaption
             DesignCode = String.Empty
             Me.CloseButton.Enabled = False
             Me.UndoAllButton.Enabled = False
             Me.SaveButton.Enabled = False
             ' Save As is offered only when the editor last reported ready.
-            If AppState._isReady Then
+            If AppState.IsEditingEnabled Then
                 Me.SaveAsDropDownButton.Enabled = True
             End If
 
@@ -359,8 +359,8 @@ Partial Public Class Form1
     ''' covers both modes. designMode gets the same strings the two radio buttons use as labels.
     ''' </summary>
     Private Sub radioDesign(ByVal sender As Object, ByVal e As System.EventArgs) Handles OnRadioButton.CheckedChanged
-        ' Mode changes have effect only while AppState.IsBusy is set.
-        If AppState.IsBusy Then
+        ' Mode changes have effect only while AppState.IsEditorReady is set.
+        If AppState.IsEditorReady Then
             With AppState.Editor
                 If OnRadioButton.Checked Then
                     ._domDocument.designMode = StringResources.ResolveString(1783983444)
@@ -398,20 +398,20 @@ Partial Public Class Form1
     ' Code Functions (saving code, open code, clean code ,write text format )
 
     Private Sub SaveDesignCode(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
-        ' Only a document with a path in AppState.Empty can be saved in place; untitled ones go
+        ' Only a document with a path in AppState.CurrentFilePath can be saved in place; untitled ones go
         ' through Save As.
-        If AppState.Empty <> String.Empty Then
+        If AppState.CurrentFilePath <> String.Empty Then
             Dim gCode As String = AppState.Editor.GetEditor.DocumentText
             ' The baseline moves only when the write succeeds, so a failed save still counts as
             ' unsaved.
-            If AppState.TryWriteText(gCode, AppState.Empty) Then
+            If AppState.TryWriteText(gCode, AppState.CurrentFilePath) Then
                 Me.DesignCode = gCode
             End If
         End If
     End Sub
 #Region "Menu File"
     Private Sub ViewDesignCode(ByVal sender As Object, ByVal e As System.EventArgs) Handles UndoAllButton.Click
-        If AppState.Empty = String.Empty Then
+        If AppState.CurrentFilePath = String.Empty Then
             AppState.Editor._domDocument.write(String.Empty)
         Else
             AppState.Editor._domDocument.write(DesignCode)
@@ -452,7 +452,7 @@ Partial Public Class Form1
                     sCode = AppState.ReadAllText(.FileName)
                     AppState.Editor._domDocument.write(sCode)
                     AppState.Editor._domDocument.close()
-                    AppState.Empty = .FileName
+                    AppState.CurrentFilePath = .FileName
                     Me.ChangeTemplateButton.Enabled = True
                     AppState.Editor.GetEditorContainer.TopToolStripPanel.Enabled = True
                     ' The title is the parent folder name, the file name and the application
@@ -489,18 +489,18 @@ Partial Public Class Form1
     ''' <summary>
     ''' Returns False when the user picks Cancel, or picks Yes and the file cannot be written. Yes
     ''' writes the file, No discards the changes.
-    ''' Untitled documents (AppState.Empty empty) are never prompted for.
+    ''' Untitled documents (AppState.CurrentFilePath empty) are never prompted for.
     ''' </summary>
     Private Function CheckSaveCode() As Boolean
         Dim sCheckCode As String
         'if is not new change
-        If AppState.Empty <> String.Empty Then
+        If AppState.CurrentFilePath <> String.Empty Then
             'get the value to compare
             sCheckCode = AppState.Editor.GetEditor.DocumentText
             If DesignCode <> sCheckCode Then
-                Select Case KryptonMessageBox.Show(StringResources.ResolveString(1783983941) & Path.GetFileName(AppState.Empty) & StringResources.ResolveString(1783983949), StringResources.ResolveString(1783982210), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+                Select Case KryptonMessageBox.Show(StringResources.ResolveString(1783983941) & Path.GetFileName(AppState.CurrentFilePath) & StringResources.ResolveString(1783983949), StringResources.ResolveString(1783982210), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                     Case Windows.Forms.DialogResult.Yes
-                        If Not AppState.TryWriteText(sCheckCode, AppState.Empty) Then Return False
+                        If Not AppState.TryWriteText(sCheckCode, AppState.CurrentFilePath) Then Return False
                     Case Windows.Forms.DialogResult.Cancel
                         Return False
                 End Select
@@ -532,16 +532,16 @@ Partial Public Class Form1
                 If AppState.TryWriteText(gCode, .FileName) Then
                     DesignCode = gCode
                 End If
-                ' AppState.Empty is set only for an untitled document, so Save As on an open file
+                ' AppState.CurrentFilePath is set only for an untitled document, so Save As on an open file
                 ' leaves Save pointing at the original path.
-                If AppState.Empty = String.Empty Then
+                If AppState.CurrentFilePath = String.Empty Then
 
-                    AppState.Empty = .FileName
+                    AppState.CurrentFilePath = .FileName
                     Me.Text = Path.GetFileNameWithoutExtension(Path.GetDirectoryName(.FileName)) & StringResources.ResolveString(1783983953) & Path.GetFileName(.FileName) & StringResources.ResolveString(1783983963) & AppState.AppCaption
                 End If
                 Me.CloseButton.Enabled = True
                 ' Save is enabled only when SetEditingEnabled last recorded a ready state.
-                If AppState._isReady Then
+                If AppState.IsEditingEnabled Then
                     Me.SaveButton.Enabled = True
                 End If
             End If
@@ -735,9 +735,9 @@ Partial Public Class Form1
             Me.UndoAllButton.Enabled = False
             Me.CleanHtmlButton.Text = StringResources.ResolveString(1783972991)
             Me.CleanHtmlButton.Values.Image = ResourceImages.GetBitmap10()
-            ' Clearing AppState.Empty makes later CheckSaveCode calls skip the prompt and disables
+            ' Clearing AppState.CurrentFilePath makes later CheckSaveCode calls skip the prompt and disables
             ' saving in place.
-            AppState.Empty = String.Empty
+            AppState.CurrentFilePath = String.Empty
             Me.Text = AppState.AppCaption
         End If
 
@@ -790,12 +790,12 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' The buttons change only while a document has a path; _isReady is recorded either way and
+    ''' The buttons change only while a document has a path; IsEditingEnabled is recorded either way and
     ''' later read by NewProject and SaveFile.
     ''' </summary>
     Friend Sub SetEditingEnabled(ByVal bstate As Boolean)
         With Me
-            If AppState.Empty <> String.Empty Then
+            If AppState.CurrentFilePath <> String.Empty Then
                 'enable disable  menu
                 .ViewHtmlButton.Enabled = bstate
                 .CleanHtmlButton.Enabled = bstate
@@ -804,7 +804,7 @@ Partial Public Class Form1
                 .SaveAsDropDownButton.Enabled = bstate
             End If
 
-            AppState._isReady = bstate
+            AppState.IsEditingEnabled = bstate
         End With
     End Sub
 

@@ -170,9 +170,9 @@ Partial Public NotInheritable Class HtmlEditor
 
     Public Sub SetForeColor(ByVal color As [Color])
 
-        ' Runs only after InitializeEditor has set AppState.IsBusy. Only R, G and B reach the
+        ' Runs only after InitializeEditor has set AppState.IsEditorReady. Only R, G and B reach the
         ' command, so alpha is dropped.
-        If AppState.IsBusy Then
+        If AppState.IsEditorReady Then
             Dim val = String.Format(StringResources.ResolveString(1783986414), color.R, color.G, color.B)
             Editor.Document.ExecCommand(StringResources.ResolveString(1783986430), False, val)
         End If
@@ -199,9 +199,9 @@ Partial Public NotInheritable Class HtmlEditor
 
     Public Sub SetBackColor(ByVal color As [Color])
 
-        ' Runs only after InitializeEditor has set AppState.IsBusy. Only R, G and B reach the
+        ' Runs only after InitializeEditor has set AppState.IsEditorReady. Only R, G and B reach the
         ' command, so alpha is dropped.
-        If AppState.IsBusy Then
+        If AppState.IsEditorReady Then
             Dim val = String.Format(StringResources.ResolveString(1783986414), color.R, color.G, color.B)
             Editor.Document.ExecCommand(StringResources.ResolveString(1783986184), False, val)
         End If
@@ -421,7 +421,7 @@ Partial Public NotInheritable Class HtmlEditor
 
         ' This also fires when SyncFontNameSelection moves the index, which reapplies that font to
         ' the current selection.
-        If AppState.IsBusy Then
+        If AppState.IsEditorReady Then
             Editor.Document.ExecCommand(StringResources.ResolveString(1783986561), False, cmbFont.Text)
             _selectedFontIndex = cmbFont.SelectedIndex
         End If
@@ -450,9 +450,9 @@ Partial Public NotInheritable Class HtmlEditor
 
     Private Sub cmbFontSize_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbFontSize.SelectedIndexChanged
 
-        ' Ignored until InitializeEditor sets AppState.IsBusy, so the initial SelectedIndex = 2
+        ' Ignored until InitializeEditor sets AppState.IsEditorReady, so the initial SelectedIndex = 2
         ' does not touch the document.
-        If AppState.IsBusy Then
+        If AppState.IsEditorReady Then
             Editor.Document.ExecCommand(StringResources.ResolveString(1783986387), False, cmbFontSize.Text)
         End If
 
@@ -876,9 +876,9 @@ Partial Public NotInheritable Class HtmlEditor
         ' Enable Editor
         Editor.AttachDocumentEvent()
 
-        ' This is set last, so every handler that checks AppState.IsBusy ignores the selection
+        ' This is set last, so every handler that checks AppState.IsEditorReady ignores the selection
         ' changes made during setup above.
-        AppState.IsBusy = True
+        AppState.IsEditorReady = True
 
     End Sub
 

@@ -6,7 +6,7 @@ Public NotInheritable Class SqliteDataAccess
     Function TestConnection(ByVal strDBPath As String) As Boolean
         Dim sqlconn As New SQLite.SQLiteConnection
         Try
-            sqlconn.ConnectionString = "Data Source=" & strDBPath & ";Version=3;Password=" & AppState.ProgramPath & ";"
+            sqlconn.ConnectionString = "Data Source=" & strDBPath & ";Version=3;Password=" & AppState.DatabasePassword & ";"
             sqlconn.Open()
             sqlconn.Close()
             Return True
@@ -23,7 +23,7 @@ Public NotInheritable Class SqliteDataAccess
     Function ExecuteCommandBatch(ByVal arrColumnList As List(Of String), ByVal strDBPath As String, ByVal tableName As String, ByVal insertMode As Byte, ByVal startIndex As Byte) As Boolean
         Dim cmdSQLite As SQLite.SQLiteCommand
         Dim sqlconn As New SQLite.SQLiteConnection
-        sqlconn.ConnectionString = "Data Source=" & strDBPath & ";Version=3;Password=" & AppState.ProgramPath & ";"
+        sqlconn.ConnectionString = "Data Source=" & strDBPath & ";Version=3;Password=" & AppState.DatabasePassword & ";"
         sqlconn.Open()
         cmdSQLite = sqlconn.CreateCommand
         cmdSQLite.CommandText = String.Empty
@@ -76,19 +76,19 @@ Public NotInheritable Class SqliteDataAccess
     ''' <summary>
     ''' Opens a database and returns a dataTable and SQLiteDataAdapter to use when editing it
     ''' </summary>
-    Function FillDataTable(ByVal strSelectQuery As String, ByRef dt As DataTable, ByRef adapter As SQLite.SQLiteDataAdapter, ByVal keyColumnName As String, ByVal strDBLocation As String, ByVal tableName As String) As Boolean
+    Function FillDataTable(ByVal strSelectQuery As String, ByRef dt As DataTable, ByRef adapter As SQLite.SQLiteDataAdapter, ByVal keyColumnName As String, ByVal strDBLocation As String, ByVal password As String) As Boolean
         Try
-            Dim strDBPath As String = "Data Source=" & strDBLocation & ";Version=3;Password=" & tableName & ";"
+            Dim connectionString As String = "Data Source=" & strDBLocation & ";Version=3;Password=" & password & ";"
             Dim strAdapterQuery As String = "SELECT " & strSelectQuery
 
             'Create an adapter
-            adapter = New SQLite.SQLiteDataAdapter(strAdapterQuery, strDBPath)
+            adapter = New SQLite.SQLiteDataAdapter(strAdapterQuery, connectionString)
 
             'Add events for the adapter
             AppState.AttachRowUpdated(adapter)
 
             'Create a commandbuilder for the adapter
-            Dim commb As New SQLite.SQLiteCommandBuilder(adapter)
+            Dim commandBuilder As New SQLite.SQLiteCommandBuilder(adapter)
 
             'Create a dataTable and fill it with the adapter
             dt = New DataTable
@@ -116,7 +116,7 @@ Public NotInheritable Class SqliteDataAccess
         Dim cmdSQLite As SQLite.SQLiteCommand = Nothing
         Dim connSQLite As New SQLite.SQLiteConnection
         Try
-            connSQLite.ConnectionString = "Data Source=" & strDBLocation & ";Version=3;Password=" & AppState.ProgramPath & ";"
+            connSQLite.ConnectionString = "Data Source=" & strDBLocation & ";Version=3;Password=" & AppState.DatabasePassword & ";"
             connSQLite.Open()
             cmdSQLite = connSQLite.CreateCommand
             ' mode is the index of the column to set, and colName holds its new value

@@ -61,9 +61,9 @@ Public Class dlgBox
         Dim value As String = Chr(34).ToString & Chr(34).ToString
 
         ' "Enter URL" is the box's initial text and counts as no address. Text that fails
-        ' MatchesPattern leaves the value as two double quotes.
+        ' IsValidUrl leaves the value as two double quotes.
         If txtBackground.Text.Trim <> String.Empty AndAlso txtBackground.Text.Trim.ToLower <> "enter url" Then
-            If AppState.MatchesPattern(txtBackground.Text.Trim) Then
+            If AppState.IsValidUrl(txtBackground.Text.Trim) Then
                 value = txtBackground.Text.Trim
             End If
         End If

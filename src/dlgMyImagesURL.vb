@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Public Class dlgMyImagesURL
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        If AppState.MatchesPattern(Me.txtURL.Text.Trim) Then
+        If AppState.IsValidUrl(Me.txtURL.Text.Trim) Then
             ' The trimmed text is what gets checked and stored.
             AppState.Settings.SetValue9(Me.txtURL.Text.Trim)
         Else

@@ -10,7 +10,7 @@ Public Class dlgSetBackground
         ElseIf UrlTextBox.Text.Trim = String.Empty Then
             'do nothing
 
-        ElseIf Not AppState.MatchesPattern(UrlTextBox.Text.Trim) Then
+        ElseIf Not AppState.IsValidUrl(UrlTextBox.Text.Trim) Then
             KryptonMessageBox.Show("Please enter a valid URL (including http://)", AppState.AppCaption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' Leaving here keeps the dialog open for correction.
             Exit Sub

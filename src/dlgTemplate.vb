@@ -63,13 +63,13 @@ Public Class dlgTemplate
 
     End Sub
     Private Sub buttonEnabler()
-        If AppState._isReady Then
+        If AppState.IsEditingEnabled Then
             My.Forms.Form1.PreviewButton.Enabled = True
             My.Forms.Form1.ViewHtmlButton.Enabled = True
         End If
         My.Forms.Form1.SaveButton.Enabled = True
         AppState.Editor.ToolStripContainer1.TopToolStripPanel.Enabled = True
-        My.Forms.Form1.SetEditingEnabled(AppState._isReady)
+        My.Forms.Form1.SetEditingEnabled(AppState.IsEditingEnabled)
         If (My.Forms.Form1.OnRadioButton.Checked) Then
             AppState.Editor.Editor.SyncDocument()
             AppState.Editor.Editor.RefreshDocument()

@@ -120,7 +120,7 @@ Public Class AppStateTests
     <InlineData("example.com/page", False)>
     <InlineData("EXAMPLE.COM", False)>
     Public Sub MatchesPattern_FollowsTheExamplesInItsComment(ByVal url As String, ByVal expected As Boolean)
-        Assert.Equal(expected, AppState.MatchesPattern(url))
+        Assert.Equal(expected, AppState.IsValidUrl(url))
     End Sub
 
     <Fact>

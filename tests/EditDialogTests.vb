@@ -309,7 +309,7 @@ Public Class EditDialogTests
 
     ''' <summary>
     ''' The placeholder and an empty box both give an empty address; an address that fails
-    ''' AppState.MatchesPattern is refused with a message and the dialog stays open.
+    ''' AppState.IsValidUrl is refused with a message and the dialog stays open.
     ''' </summary>
     <Theory>
     <InlineData("Enter URL (http://)", "")>

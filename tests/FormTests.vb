@@ -76,7 +76,7 @@ Public Class FormTests
             Dim form As New Form1
             Try
                 ' As OpenFile leaves it: the file's path and its text as the baseline.
-                AppState.Empty = Path.Combine(dir.Path, "nofolder", "ad.html")
+                AppState.CurrentFilePath = Path.Combine(dir.Path, "nofolder", "ad.html")
                 GetType(Form1).GetField("DesignCode", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, "<p>as opened</p>")
                 form.SaveButton.Enabled = True
                 form.SaveButton.PerformClick()
@@ -86,7 +86,7 @@ Public Class FormTests
                 Assert.Equal(3, closer.Messages.Count)
                 Assert.Equal("Error Writing File.", closer.Messages(2))
             Finally
-                AppState.Empty = String.Empty
+                AppState.CurrentFilePath = String.Empty
                 AppState.Editor = Nothing
                 form.Dispose()
             End Try

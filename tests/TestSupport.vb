@@ -60,7 +60,7 @@ End Class
 
 ''' <summary>
 ''' A folder of its own for the program's files: AppState.AppDirectory points at it, and
-''' AppState.ProgramPath (the database password) is set, until disposed.
+''' AppState.DatabasePassword is set, until disposed.
 ''' </summary>
 Friend NotInheritable Class TempAppDirectory
     Implements IDisposable
@@ -71,7 +71,7 @@ Friend NotInheritable Class TempAppDirectory
     Public Sub New()
         Directory.CreateDirectory(Path)
         AppState.AppDirectory = Path
-        AppState.ProgramPath = "secret"
+        AppState.DatabasePassword = "secret"
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
