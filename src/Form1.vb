@@ -30,13 +30,13 @@ Partial Public Class Form1
         ' Position and size are stored only in the normal state, and a maximized window stores
         ' just its state flag. A minimized window stores nothing, so the last saved values remain.
         If Me.WindowState = FormWindowState.Normal Then
-            mySettings.SetValue3(StringResources.ResolveString(1783983457))
-            mySettings.SetValue4(Me.Location.X.ToString)
-            mySettings.SetValue5(Me.Location.Y.ToString)
-            mySettings.SetValue6(Me.Size.Width.ToString)
-            mySettings.SetValue7(Me.Size.Height.ToString)
+            mySettings.SetWindowState(StringResources.ResolveString(1783983457))
+            mySettings.SetWindowLeft(Me.Location.X.ToString)
+            mySettings.SetWindowTop(Me.Location.Y.ToString)
+            mySettings.SetWindowWidth(Me.Size.Width.ToString)
+            mySettings.SetWindowHeight(Me.Size.Height.ToString)
         ElseIf Me.WindowState = FormWindowState.Maximized Then
-            mySettings.SetValue3(StringResources.ResolveString(1783983465))
+            mySettings.SetWindowState(StringResources.ResolveString(1783983465))
         End If
         mySettings = Nothing
     End Sub
@@ -161,7 +161,7 @@ Partial Public Class Form1
                 ' PerformClick runs the matching skin handler, which applies the palette, updates
                 ' the other skin items and writes the same value back to the setting. A value that
                 ' matches no case leaves the designer palette in place.
-                Select Case AppState.Settings.GetValue2()
+                Select Case AppState.Settings.GetSkin()
                     Case StringResources.ResolveString(1783981785)
                         Office2010BlueMenuItem.PerformClick()
                     Case StringResources.ResolveString(1783981761)
@@ -192,19 +192,19 @@ Partial Public Class Form1
                 'and if x,y >-1 if WindowState.Normal
                 'before they return as negative numbers
                 'then form will not display
-                If .GetValue3() = StringResources.ResolveString(1783983465) Then
+                If .GetWindowState() = StringResources.ResolveString(1783983465) Then
                     Me.WindowState = FormWindowState.Maximized
                 Else
                     Me.WindowState = FormWindowState.Normal
                     ' Size is applied only when both stored values exceed 100, otherwise 800x600
                     ' is used; for example 1024x90 becomes 800x600. A non-numeric value makes CInt
                     ' throw, which ends the program through the Catch below.
-                    If CInt(.GetValue7()) > 100 AndAlso CInt(.GetValue6()) > 100 Then
-                        Me.Size = New Size(CInt(.GetValue6()), CInt(.GetValue7()))
+                    If CInt(.GetWindowHeight()) > 100 AndAlso CInt(.GetWindowWidth()) > 100 Then
+                        Me.Size = New Size(CInt(.GetWindowWidth()), CInt(.GetWindowHeight()))
                         ' Location is restored only when both coordinates are 0 or more; a stored
                         ' (-8, 40) keeps the centered start position.
-                        If CInt(.GetValue4()) > -1 AndAlso CInt(.GetValue5()) > -1 Then
-                            Me.Location = New Point(CInt(.GetValue4()), CInt(.GetValue5()))
+                        If CInt(.GetWindowLeft()) > -1 AndAlso CInt(.GetWindowTop()) > -1 Then
+                            Me.Location = New Point(CInt(.GetWindowLeft()), CInt(.GetWindowTop()))
                         End If
                     Else
                         Me.Size = New Size(800, 600)
@@ -274,15 +274,15 @@ Partial Public Class Form1
         ' The reachability probe runs only while the setting still holds its initial value; once
         ' changed it is never set back here, so the image buttons below stay visible on later
         ' runs.
-        If AppState.Settings.GetValue8() = StringResources.ResolveString(1783983457) Then
+        If AppState.Settings.GetMyImagesEnabled() = StringResources.ResolveString(1783983457) Then
             If AppState.IsUrlReachable(StringResources.ResolveString(1783978614)) Then
-                AppState.Settings.SetValue8(StringResources.ResolveString(1783983465))
+                AppState.Settings.SetMyImagesEnabled(StringResources.ResolveString(1783983465))
             End If
         End If
 
         ' With the setting unchanged, the image-related buttons and the separator above them are
         ' hidden.
-        If AppState.Settings.GetValue8() = StringResources.ResolveString(1783983457) Then
+        If AppState.Settings.GetMyImagesEnabled() = StringResources.ResolveString(1783983457) Then
             Me.MyImagesButton.Visible = False
             Me.MyImagesUrlMenuItem.Visible = False
             Me.WebsiteSeparatorTwo.Visible = False
@@ -570,13 +570,13 @@ Partial Public Class Form1
         ' The placeholder is swapped for the stored member ID only for display and swapped back on
         ' OK, so the document itself always keeps the placeholder.
         If AppState.Editor.GetEditor.DocumentText.Contains(StringResources.ResolveString(1783982130)) Then
-            If AppState.Settings.GetValue1() = String.Empty Then
+            If AppState.Settings.GetMemberId() = String.Empty Then
                 AppState.ShowMemberIdDialog(String.Empty)
             End If
             ' If the ID is still empty after the dialog, nothing is shown and the document is left
             ' as it was.
-            If AppState.Settings.GetValue1() <> String.Empty Then
-                sCode = sCode.Replace(StringResources.ResolveString(1783982130), AppState.Settings.GetValue1())
+            If AppState.Settings.GetMemberId() <> String.Empty Then
+                sCode = sCode.Replace(StringResources.ResolveString(1783982130), AppState.Settings.GetMemberId())
             Else
                 KryptonMessageBox.Show(StringResources.ResolveString(1783982117), AppState.AppCaption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return
@@ -590,7 +590,7 @@ Partial Public Class Form1
                 ' Every occurrence of the member ID is turned back into the placeholder, including
                 ' any copy of the ID the user typed into the box, so the placeholder never leaks
                 ' out as a real ID.
-                sCode = sCode.Replace(AppState.Settings.GetValue1(), StringResources.ResolveString(1783982130))
+                sCode = sCode.Replace(AppState.Settings.GetMemberId(), StringResources.ResolveString(1783982130))
             End If
             AppState.Editor._domDocument.write(sCode)
             AppState.Editor._domDocument.close()
@@ -608,77 +608,77 @@ Partial Public Class Form1
         SetSystemSkin(CType(sender, ToolStripMenuItem))
         ' The setting is written after the palette is applied; UI_Load reads it back to pick the
         ' skin at startup.
-        AppState.Settings.SetValue2(StringResources.ResolveString(1783981785))
+        AppState.Settings.SetSkin(StringResources.ResolveString(1783981785))
     End Sub
 
     Private Sub SkinOffice2010Silver(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2010SilverMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteOffice2010Silver
         SetSystemSkin(CType(sender, ToolStripMenuItem))
-        AppState.Settings.SetValue2(StringResources.ResolveString(1783981761))
+        AppState.Settings.SetSkin(StringResources.ResolveString(1783981761))
     End Sub
 
     Private Sub SkinOffice2010Black(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2010BlackMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteOffice2010Black
         SetSystemSkin(CType(sender, ToolStripMenuItem))
-        AppState.Settings.SetValue2(StringResources.ResolveString(1783981769))
+        AppState.Settings.SetSkin(StringResources.ResolveString(1783981769))
     End Sub
 
     Private Sub SkinOffice2007Blue(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2007BlueMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteOffice2007Blue
         SetSystemSkin(CType(sender, ToolStripMenuItem))
-        AppState.Settings.SetValue2(StringResources.ResolveString(1783983737))
+        AppState.Settings.SetSkin(StringResources.ResolveString(1783983737))
     End Sub
 
     Private Sub SkinOffice2007Silver(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2007SilverMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteOffice2007Silver
         SetSystemSkin(CType(sender, ToolStripMenuItem))
-        AppState.Settings.SetValue2(StringResources.ResolveString(1783983713))
+        AppState.Settings.SetSkin(StringResources.ResolveString(1783983713))
     End Sub
 
     Private Sub SkinOffice2007Black(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2007BlackMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteOffice2007Black
         SetSystemSkin(CType(sender, ToolStripMenuItem))
-        AppState.Settings.SetValue2(StringResources.ResolveString(1783983721))
+        AppState.Settings.SetSkin(StringResources.ResolveString(1783983721))
     End Sub
 
     Private Sub SkinOffice2003(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2003MenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteProfessionalOffice2003
         SetSystemSkin(CType(sender, ToolStripMenuItem))
-        AppState.Settings.SetValue2(StringResources.ResolveString(1783984017))
+        AppState.Settings.SetSkin(StringResources.ResolveString(1783984017))
     End Sub
 
     Private Sub SkinSparkleBlue(ByVal sender As Object, ByVal e As System.EventArgs) Handles SparkleBlueMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteSparkleBlue
         SetSystemSkin(CType(sender, ToolStripMenuItem))
-        AppState.Settings.SetValue2(StringResources.ResolveString(1783984025))
+        AppState.Settings.SetSkin(StringResources.ResolveString(1783984025))
     End Sub
 
     Private Sub SkinSparkleOrange(ByVal sender As Object, ByVal e As System.EventArgs) Handles SparkleOrangeMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteSparkleOrange
         SetSystemSkin(CType(sender, ToolStripMenuItem))
-        AppState.Settings.SetValue2(StringResources.ResolveString(1783984001))
+        AppState.Settings.SetSkin(StringResources.ResolveString(1783984001))
     End Sub
 
     Private Sub SkinSparklePurple(ByVal sender As Object, ByVal e As System.EventArgs) Handles SparklePurpleMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteSparklePurple
         SetSystemSkin(CType(sender, ToolStripMenuItem))
-        AppState.Settings.SetValue2(StringResources.ResolveString(1783972321))
+        AppState.Settings.SetSkin(StringResources.ResolveString(1783972321))
     End Sub
 
     Private Sub SkinSystem(ByVal sender As Object, ByVal e As System.EventArgs) Handles SystemMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteProfessionalSystem
         SetSystemSkin(CType(sender, ToolStripMenuItem))
-        AppState.Settings.SetValue2(StringResources.ResolveString(1783984009))
+        AppState.Settings.SetSkin(StringResources.ResolveString(1783984009))
     End Sub
 
     ''' <summary>
@@ -752,12 +752,12 @@ Partial Public Class Form1
             ' afterwards the preview is cancelled.
             If AppState.Editor.GetEditor.DocumentText.Contains(StringResources.ResolveString(1783982130)) Then
 
-                If AppState.Settings.GetValue1() = String.Empty Then
+                If AppState.Settings.GetMemberId() = String.Empty Then
                     AppState.ShowMemberIdDialog(String.Empty)
                 End If
 
 
-                If AppState.Settings.GetValue1() <> String.Empty Then
+                If AppState.Settings.GetMemberId() <> String.Empty Then
                     AppState.TryWriteText(PopUpImage(AppState.Editor.GetEditor.DocumentText), AppState.AppDirectory & StringResources.ResolveString(1783982567))
                 Else
                     KryptonMessageBox.Show(StringResources.ResolveString(1783982117), AppState.AppCaption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -782,7 +782,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Function PopUpImage(ByVal StrCode As String) As String
         If StrCode.Contains(StringResources.ResolveString(1783982130)) Then
-            Return (StrCode.Replace(StringResources.ResolveString(1783982130), AppState.Settings.GetValue1()))
+            Return (StrCode.Replace(StringResources.ResolveString(1783982130), AppState.Settings.GetMemberId()))
         Else
             Return StrCode
         End If
@@ -814,7 +814,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MyImages(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyImagesButton.Click
-        Process.Start(AppState.Settings.GetValue9())
+        Process.Start(AppState.Settings.GetMyImagesUrl())
     End Sub
 
     Private Sub MyImagesURL(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyImagesUrlMenuItem.Click
@@ -830,7 +830,7 @@ Partial Public Class Form1
         ' The button's own Text is the toggle state: the first label means clean on click, any
         ' other label means restore the markup saved in CheckCode.
         If Me.CleanHtmlButton.Text = StringResources.ResolveString(1783972991) Then
-            If AppState.Settings.GetValue12() = StringResources.ResolveString(1783981785) Then
+            If AppState.Settings.GetTidyHelpOption() = StringResources.ResolveString(1783981785) Then
                 Dim dlg As New dlgHTMLTidyHelp()
                 dlg.ShowDialog()
             End If

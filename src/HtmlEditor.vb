@@ -760,7 +760,7 @@ Partial Public NotInheritable Class HtmlEditor
     End Sub
 
     Private Sub MarqueeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MarqueeToolStripMenuItem.Click
-        If AppState.Settings.GetValue11() = StringResources.ResolveString(1783981785) Then
+        If AppState.Settings.GetMarqueeHelpOption() = StringResources.ResolveString(1783981785) Then
             Dim dlg As New dlgMarqueeHelp()
             dlg.ShowDialog()
         End If

@@ -6,23 +6,23 @@ Public NotInheritable Class SettingsRecord
 
 #Region "Private Members"
 
-	Private mstrEbayUrlName As String
+	Private mstrMemberId As String
 
-	Private mstrEbayTextTitle As String
-	Private mstrEbayTextMedium As String
-	Private mstrEbayTextBlocks As String
-	Private mstrEbayTextFineFinal As String
+	Private mstrSkin As String
+	Private mstrWindowState As String
+	Private mstrWindowLeft As String
+	Private mstrWindowTop As String
 
-	Private mstrEbayFeedbackHeader As String
-	Private mstrEbayFeedbackContent As String
+	Private mstrWindowWidth As String
+	Private mstrWindowHeight As String
 
-	Private mstrEbayReturnsHeader As String
-	Private mstrEbayReturnsContent As String
+	Private mstrMyImagesEnabled As String
+	Private mstrMyImagesUrl As String
 
-	Private mstrEbayPaymentHeader As String
-	Private mstrEbayPaymentContent As String
+	Private mstrValue10 As String
+	Private mstrMarqueeHelpOption As String
 
-	Private mstrEbayShippingHeader As String
+	Private mstrTidyHelpOption As String
 
 #End Region
 
@@ -32,18 +32,18 @@ Public NotInheritable Class SettingsRecord
 		' SettingsTable must already hold at least one row. Column 0 is not read, so the fields
 		' map to columns 1 through 12, and a null cell becomes an empty string.
 		Dim row As DataRow = SettingsTable.Rows(0)
-		mstrEbayUrlName = row.Item(1).ToString
-		mstrEbayTextTitle = row.Item(2).ToString
-		mstrEbayTextMedium = row.Item(3).ToString
-		mstrEbayTextBlocks = row.Item(4).ToString
-		mstrEbayTextFineFinal = row.Item(5).ToString
-		mstrEbayFeedbackHeader = row.Item(6).ToString
-		mstrEbayFeedbackContent = row.Item(7).ToString
-		mstrEbayReturnsHeader = row.Item(8).ToString
-		mstrEbayReturnsContent = row.Item(9).ToString
-		mstrEbayPaymentHeader = row.Item(10).ToString
-		mstrEbayPaymentContent = row.Item(11).ToString
-		mstrEbayShippingHeader = row.Item(12).ToString
+		mstrMemberId = row.Item(1).ToString
+		mstrSkin = row.Item(2).ToString
+		mstrWindowState = row.Item(3).ToString
+		mstrWindowLeft = row.Item(4).ToString
+		mstrWindowTop = row.Item(5).ToString
+		mstrWindowWidth = row.Item(6).ToString
+		mstrWindowHeight = row.Item(7).ToString
+		mstrMyImagesEnabled = row.Item(8).ToString
+		mstrMyImagesUrl = row.Item(9).ToString
+		mstrValue10 = row.Item(10).ToString
+		mstrMarqueeHelpOption = row.Item(11).ToString
+		mstrTidyHelpOption = row.Item(12).ToString
 	End Sub
 
 #End Region
@@ -68,103 +68,103 @@ Public NotInheritable Class SettingsRecord
 #Region "Accessors"
 
 	''' <summary>
-	''' Accessor pair N reads and writes column N, so renumbering a pair moves it to a different
-	''' column.
+	''' Each pair reads and writes the column that the constructor reads its field from. Column 10
+	''' has no caller, so its pair is named by its number.
 	''' </summary>
-	Public Function GetValue1() As String
-		Return mstrEbayUrlName
+	Public Function GetMemberId() As String
+		Return mstrMemberId
 	End Function
 
-	Public Sub SetValue1(ByVal value As String)
-		updateInfo(1, mstrEbayUrlName, value)
+	Public Sub SetMemberId(ByVal value As String)
+		updateInfo(1, mstrMemberId, value)
 	End Sub
 
-	Public Function GetValue2() As String
-		Return mstrEbayTextTitle
+	Public Function GetSkin() As String
+		Return mstrSkin
 	End Function
 
-	Public Sub SetValue2(ByVal value As String)
-		updateInfo(2, mstrEbayTextTitle, value)
+	Public Sub SetSkin(ByVal value As String)
+		updateInfo(2, mstrSkin, value)
 	End Sub
 
-	Public Function GetValue3() As String
-		Return mstrEbayTextMedium
+	Public Function GetWindowState() As String
+		Return mstrWindowState
 	End Function
 
-	Public Sub SetValue3(ByVal value As String)
-		updateInfo(3, mstrEbayTextMedium, value)
+	Public Sub SetWindowState(ByVal value As String)
+		updateInfo(3, mstrWindowState, value)
 	End Sub
 
-	Public Function GetValue4() As String
-		Return mstrEbayTextBlocks
+	Public Function GetWindowLeft() As String
+		Return mstrWindowLeft
 	End Function
 
-	Public Sub SetValue4(ByVal value As String)
-		updateInfo(4, mstrEbayTextBlocks, value)
+	Public Sub SetWindowLeft(ByVal value As String)
+		updateInfo(4, mstrWindowLeft, value)
 	End Sub
 
-	Public Function GetValue5() As String
-		Return mstrEbayTextFineFinal
+	Public Function GetWindowTop() As String
+		Return mstrWindowTop
 	End Function
 
-	Public Sub SetValue5(ByVal value As String)
-		updateInfo(5, mstrEbayTextFineFinal, value)
+	Public Sub SetWindowTop(ByVal value As String)
+		updateInfo(5, mstrWindowTop, value)
 	End Sub
 
-	Public Function GetValue6() As String
-		Return mstrEbayFeedbackHeader
+	Public Function GetWindowWidth() As String
+		Return mstrWindowWidth
 	End Function
 
-	Public Sub SetValue6(ByVal value As String)
-		updateInfo(6, mstrEbayFeedbackHeader, value)
+	Public Sub SetWindowWidth(ByVal value As String)
+		updateInfo(6, mstrWindowWidth, value)
 	End Sub
 
-	Public Function GetValue7() As String
-		Return mstrEbayFeedbackContent
+	Public Function GetWindowHeight() As String
+		Return mstrWindowHeight
 	End Function
 
-	Public Sub SetValue7(ByVal value As String)
-		updateInfo(7, mstrEbayFeedbackContent, value)
+	Public Sub SetWindowHeight(ByVal value As String)
+		updateInfo(7, mstrWindowHeight, value)
 	End Sub
 
-	Public Function GetValue8() As String
-		Return mstrEbayReturnsHeader
+	Public Function GetMyImagesEnabled() As String
+		Return mstrMyImagesEnabled
 	End Function
 
-	Public Sub SetValue8(ByVal value As String)
-		updateInfo(8, mstrEbayReturnsHeader, value)
+	Public Sub SetMyImagesEnabled(ByVal value As String)
+		updateInfo(8, mstrMyImagesEnabled, value)
 	End Sub
 
-	Public Function GetValue9() As String
-		Return mstrEbayReturnsContent
+	Public Function GetMyImagesUrl() As String
+		Return mstrMyImagesUrl
 	End Function
 
-	Public Sub SetValue9(ByVal value As String)
-		updateInfo(9, mstrEbayReturnsContent, value)
+	Public Sub SetMyImagesUrl(ByVal value As String)
+		updateInfo(9, mstrMyImagesUrl, value)
 	End Sub
 
 	Public Function GetValue10() As String
-		Return mstrEbayPaymentHeader
+		Return mstrValue10
 	End Function
 
 	Public Sub SetValue10(ByVal value As String)
-		updateInfo(10, mstrEbayPaymentHeader, value)
+		updateInfo(10, mstrValue10, value)
 	End Sub
 
-	Public Function GetValue11() As String
-		Return mstrEbayPaymentContent
+	Public Function GetMarqueeHelpOption() As String
+		Return mstrMarqueeHelpOption
 	End Function
 
-	Public Sub SetValue11(ByVal value As String)
-		updateInfo(11, mstrEbayPaymentContent, value)
+	Public Sub SetMarqueeHelpOption(ByVal value As String)
+		updateInfo(11, mstrMarqueeHelpOption, value)
 	End Sub
 
-	Public Function GetValue12() As String
-		Return mstrEbayShippingHeader
+	Public Function GetTidyHelpOption() As String
+		Return mstrTidyHelpOption
 	End Function
 
-	Public Sub SetValue12(ByVal value As String)
-		updateInfo(12, mstrEbayShippingHeader, value)
+	Public Sub SetTidyHelpOption(ByVal value As String)
+		updateInfo(12, mstrTidyHelpOption, value)
 	End Sub
 
 	''' <summary>
@@ -174,9 +174,9 @@ Public NotInheritable Class SettingsRecord
 	Public Sub DisableOption(ByVal optionName As String)
 		Select Case optionName
 			Case "HTMLTidyHelpDisplay"
-				SetValue12("0")
+				SetTidyHelpOption("0")
 			Case "marqueehelp"
-				SetValue11("0")
+				SetMarqueeHelpOption("0")
 		End Select
 	End Sub
 

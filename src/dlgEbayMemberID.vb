@@ -2,7 +2,7 @@ Public Class dlgEbayMemberID
 
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' Only OK stores the ID; a blank or all-space entry is passed on as an empty string.
-        AppState.Settings.SetValue1(txtEbayID.Text.Trim)
+        AppState.Settings.SetMemberId(txtEbayID.Text.Trim)
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
@@ -13,7 +13,7 @@ Public Class dlgEbayMemberID
     End Sub
 
     Private Sub dlgEbayMemberID_Load(sender As Object, e As EventArgs) Handles Me.Load
-        txtEbayID.Text = AppState.Settings.GetValue1()
+        txtEbayID.Text = AppState.Settings.GetMemberId()
         ' Focus goes to the box so the stored ID can be edited at once.
         txtEbayID.Select()
     End Sub

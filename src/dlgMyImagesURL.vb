@@ -5,7 +5,7 @@ Public Class dlgMyImagesURL
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         If AppState.IsValidUrl(Me.txtURL.Text.Trim) Then
             ' The trimmed text is what gets checked and stored.
-            AppState.Settings.SetValue9(Me.txtURL.Text.Trim)
+            AppState.Settings.SetMyImagesUrl(Me.txtURL.Text.Trim)
         Else
             ComponentFactory.Krypton.Toolkit.KryptonMessageBox.Show("Please specify a valid path.", AppState.AppCaption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' Leaving before DialogResult is set keeps the dialog open so the entry can be
@@ -28,6 +28,6 @@ Public Class dlgMyImagesURL
     End Sub
 
     Private Sub dlgMyImagesURL_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        txtURL.Text = AppState.Settings.GetValue9()
+        txtURL.Text = AppState.Settings.GetMyImagesUrl()
     End Sub
 End Class

@@ -133,11 +133,11 @@ Public Class DataTests
         Using dir As New TempAppDirectory(), closer As New ModalCloser()
             Try
                 SetUpSettings("0", "id", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12")
-                AppState.Settings.SetValue5("5")
+                AppState.Settings.SetWindowTop("5")
                 Assert.Empty(closer.Messages)
-                AppState.Settings.SetValue5("500")
+                AppState.Settings.SetWindowTop("500")
                 Assert.Single(closer.Messages)
-                Assert.Equal("5", AppState.Settings.GetValue5())
+                Assert.Equal("5", AppState.Settings.GetWindowTop())
             Finally
                 DeleteProgramDatabase()
             End Try
@@ -157,7 +157,7 @@ Public Class DataTests
                 SetUpSettings(values)
                 AppState.Settings.DisableOption(optionName)
                 Assert.Single(closer.Messages)
-                Assert.Equal("1", If(column = 12, AppState.Settings.GetValue12(), AppState.Settings.GetValue11()))
+                Assert.Equal("1", If(column = 12, AppState.Settings.GetTidyHelpOption(), AppState.Settings.GetMarqueeHelpOption()))
                 AppState.Settings.DisableOption("unknown")
                 Assert.Single(closer.Messages)
             Finally

@@ -37,7 +37,7 @@ Public Class SettingsDialogTests
             If userName <> "" Then Assert.Equal(userName, seen(1))
             Assert.Equal("stored", seen(2))
             Assert.Equal(If(writes, 1, 0), closer.Messages.Count)
-            Assert.Equal("stored", AppState.Settings.GetValue1())
+            Assert.Equal("stored", AppState.Settings.GetMemberId())
         End Using
     End Sub
 
@@ -57,7 +57,7 @@ Public Class SettingsDialogTests
             Assert.Equal(If(valid, DialogResult.OK, DialogResult.None), dlg.DialogResult)
             Assert.Single(closer.Messages)
             Assert.Equal(Not valid, closer.Messages(0) = "Please specify a valid path.")
-            Assert.Equal("old.com/", AppState.Settings.GetValue9())
+            Assert.Equal("old.com/", AppState.Settings.GetMyImagesUrl())
             dlg.Close()
         End Using
     End Sub
@@ -72,7 +72,7 @@ Public Class SettingsDialogTests
             Assert.Equal("c:\draranix\temp\ebay", dlg.txtURL.Text)
             Assert.True(dlg.Visible)
             Assert.Empty(closer.Messages)
-            Assert.Equal("old.com/", AppState.Settings.GetValue9())
+            Assert.Equal("old.com/", AppState.Settings.GetMyImagesUrl())
             dlg.Close()
         End Using
     End Sub
