@@ -8,37 +8,34 @@ Partial Public Class Form1
     '-****************************-
     '-          Variables         -
     '-****************************-
-    Private DesignCode As String = String.Empty
+    Private SavedHtml As String = String.Empty
     ''' <summary>
     ''' Set when the startup page loaded, and read when a document is closed.
     ''' </summary>
-    Private lastPopUP As Boolean = False
+    Private startPageLoaded As Boolean = False
     ''' <summary>
     ''' Markup from before the last clean, kept for the restore click.
     ''' </summary>
-    Dim CheckCode As String = String.Empty
+    Dim htmlBeforeClean As String = String.Empty
     Friend _loadCompleted As Boolean = False
 
 
     Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim mySettings As SettingsRecord
         ' Cancelling the close does not stop the window state from being recorded below.
         If Me.CheckSaveCode = False Then
             e.Cancel = True
         End If
-        mySettings = AppState.Settings
         ' Position and size are stored only in the normal state, and a maximized window stores
         ' just its state flag. A minimized window stores nothing, so the last saved values remain.
         If Me.WindowState = FormWindowState.Normal Then
-            mySettings.SetWindowState(StringResources.ResolveString(1783983457))
-            mySettings.SetWindowLeft(Me.Location.X.ToString)
-            mySettings.SetWindowTop(Me.Location.Y.ToString)
-            mySettings.SetWindowWidth(Me.Size.Width.ToString)
-            mySettings.SetWindowHeight(Me.Size.Height.ToString)
+            AppState.Settings.SetWindowState(StringResources.ResolveString(1783983457))
+            AppState.Settings.SetWindowLeft(Me.Location.X.ToString)
+            AppState.Settings.SetWindowTop(Me.Location.Y.ToString)
+            AppState.Settings.SetWindowWidth(Me.Size.Width.ToString)
+            AppState.Settings.SetWindowHeight(Me.Size.Height.ToString)
         ElseIf Me.WindowState = FormWindowState.Maximized Then
-            mySettings.SetWindowState(StringResources.ResolveString(1783983465))
+            AppState.Settings.SetWindowState(StringResources.ResolveString(1783983465))
         End If
-        mySettings = Nothing
     End Sub
 
     Private Sub CreateDatabase()
@@ -52,7 +49,7 @@ Partial Public Class Form1
         'create database file
         Try
             'test connection with database
-            bAns = AppState.DataAccess.TestConnection(AppState.AppDirectory & StringResources.ResolveString(1783983761))
+            bAns = AppState.DataAccess.TestConnection(sDBPath)
             ' Each step runs only if every step before it succeeded, so one failure skips the rest
             ' and leads to the cleanup below.
             If bAns Then
@@ -71,14 +68,14 @@ Partial Public Class Form1
             End If
 
             If bAns Then
-                Dim al As SQLiteDataAdapter
+                Dim adapter As SQLiteDataAdapter
                 'insert into table settings default values
-                al = AppState.GetSettingsAdapter()
+                adapter = AppState.GetSettingsAdapter()
                 ' The table is filled first so that NewRow gets the real column set; indexes 1 to
                 ' 20 must exist in that schema.
-                AppState.DataAccess.FillDataTable(StringResources.ResolveString(1783983749), AppState.SettingsTable, al, StringResources.ResolveString(1783983825), AppState.AppDirectory & StringResources.ResolveString(1783983761), AppState.DatabasePassword)
+                AppState.DataAccess.FillDataTable(StringResources.ResolveString(1783983749), AppState.SettingsTable, adapter, StringResources.ResolveString(1783983825), sDBPath, AppState.DatabasePassword)
                 ' The adapter that filled the table is stored back so the Update below uses it.
-                AppState.SetSettingsAdapter(al)
+                AppState.SetSettingsAdapter(adapter)
                 Dim m_Row As DataRow
                 m_Row = AppState.SettingsTable.NewRow
 
@@ -92,7 +89,7 @@ Partial Public Class Form1
                 m_Row(6) = StringResources.ResolveString(1783983815)
                 m_Row(7) = StringResources.ResolveString(1783983857)
                 m_Row(8) = StringResources.ResolveString(1783983457)
-                ' Column 9 starts with the same string that UI_Load probes with IsUrlReachable.
+                ' Column 9 starts with the same string that Form1_Load probes with IsUrlReachable.
                 m_Row(9) = StringResources.ResolveString(1783978614)
                 m_Row(10) = StringResources.ResolveString(1783981785)
                 m_Row(11) = StringResources.ResolveString(1783981785)
@@ -125,7 +122,7 @@ Partial Public Class Form1
     End Sub
 
 #Region "Form"
-    Private Sub UI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Me.Cursor = Cursors.WaitCursor
         Me.Visible = False
@@ -291,7 +288,7 @@ Partial Public Class Form1
         'set default popup form
         If AppState.IsUrlReachable(StringResources.ResolveString(1783984100)) Then
             AppState.Editor.GetEditor.Navigate(StringResources.ResolveString(1783984100))
-            Me.lastPopUP = True
+            Me.startPageLoaded = True
         End If
 
         ' The designer already checks Off, so this raises no event when the value is unchanged.
@@ -317,13 +314,13 @@ Partial Public Class Form1
 
     Private Sub NewProject(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewButton.Click
 
-        Dim bAnsweer As Boolean
+        Dim answer As Boolean
         Dim dlg As dlgTemplate
 
 
         'Check for changes in code
-        bAnsweer = Me.CheckSaveCode
-        If bAnsweer = False Then
+        answer = Me.CheckSaveCode
+        If answer = False Then
             Return
         End If
 
@@ -332,13 +329,13 @@ Partial Public Class Form1
 
         dlg.Height = 200
         dlg.GetLblNote.Visible = False
-        bAnsweer = (dlg.ShowDialog = Windows.Forms.DialogResult.OK)
+        answer = (dlg.ShowDialog = Windows.Forms.DialogResult.OK)
         ' On OK the document becomes untitled with an empty baseline, so Save stays off and
         ' CheckSaveCode stops prompting until a file is opened or saved.
-        If bAnsweer Then
+        If answer Then
             AppState.CurrentFilePath = String.Empty
             Me.Text = AppState.AppCaption
-            DesignCode = String.Empty
+            SavedHtml = String.Empty
             Me.CloseButton.Enabled = False
             Me.UndoAllButton.Enabled = False
             Me.SaveButton.Enabled = False
@@ -358,7 +355,7 @@ Partial Public Class Form1
     ''' This one handler fires both when On becomes checked and when it becomes unchecked, so it
     ''' covers both modes. designMode gets the same strings the two radio buttons use as labels.
     ''' </summary>
-    Private Sub radioDesign(ByVal sender As Object, ByVal e As System.EventArgs) Handles OnRadioButton.CheckedChanged
+    Private Sub DesignModeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OnRadioButton.CheckedChanged
         ' Mode changes have effect only while AppState.IsEditorReady is set.
         If AppState.IsEditorReady Then
             With AppState.Editor
@@ -378,7 +375,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub OpenDesignCode(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChangeTemplateButton.Click
+    Private Sub ChangeTemplate(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChangeTemplateButton.Click
 
         ' Create instance of form class  designCode
         Dim dlg As New dlgTemplate
@@ -397,7 +394,7 @@ Partial Public Class Form1
 
     ' Code Functions (saving code, open code, clean code ,write text format )
 
-    Private Sub SaveDesignCode(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+    Private Sub SaveCurrentFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         ' Only a document with a path in AppState.CurrentFilePath can be saved in place; untitled ones go
         ' through Save As.
         If AppState.CurrentFilePath <> String.Empty Then
@@ -405,23 +402,23 @@ Partial Public Class Form1
             ' The baseline moves only when the write succeeds, so a failed save still counts as
             ' unsaved.
             If AppState.TryWriteText(gCode, AppState.CurrentFilePath) Then
-                Me.DesignCode = gCode
+                Me.SavedHtml = gCode
             End If
         End If
     End Sub
 #Region "Menu File"
-    Private Sub ViewDesignCode(ByVal sender As Object, ByVal e As System.EventArgs) Handles UndoAllButton.Click
+    Private Sub UndoAllChanges(ByVal sender As Object, ByVal e As System.EventArgs) Handles UndoAllButton.Click
         If AppState.CurrentFilePath = String.Empty Then
             AppState.Editor._domDocument.write(String.Empty)
         Else
-            AppState.Editor._domDocument.write(DesignCode)
+            AppState.Editor._domDocument.write(SavedHtml)
         End If
         ' MSHTML needs close() after write() to finish the document stream; every write in this
         ' form is followed by close().
         AppState.Editor._domDocument.close()
 
-        ' Switching On when Off is checked triggers radioDesign, which syncs and refreshes itself;
-        ' the else branch does it directly.
+        ' Switching On when Off is checked triggers DesignModeChanged, which syncs and refreshes
+        ' itself; the else branch does it directly.
         If OffRadioButton.Checked Then
             OnRadioButton.Checked = True
         Else
@@ -476,7 +473,7 @@ Partial Public Class Form1
 
                     ' The comparison baseline for unsaved changes is the file text as read, not
                     ' the DocumentText the editor produces from it.
-                    Me.DesignCode = sCode
+                    Me.SavedHtml = sCode
                     Me.CleanHtmlButton.Text = StringResources.ResolveString(1783972991)
                     Me.CleanHtmlButton.Values.Image = ResourceImages.GetBitmap10()
                 End If
@@ -497,7 +494,7 @@ Partial Public Class Form1
         If AppState.CurrentFilePath <> String.Empty Then
             'get the value to compare
             sCheckCode = AppState.Editor.GetEditor.DocumentText
-            If DesignCode <> sCheckCode Then
+            If SavedHtml <> sCheckCode Then
                 Select Case KryptonMessageBox.Show(StringResources.ResolveString(1783983941) & Path.GetFileName(AppState.CurrentFilePath) & StringResources.ResolveString(1783983949), StringResources.ResolveString(1783982210), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                     Case Windows.Forms.DialogResult.Yes
                         If Not AppState.TryWriteText(sCheckCode, AppState.CurrentFilePath) Then Return False
@@ -530,7 +527,7 @@ Partial Public Class Form1
                 ' The baseline moves only when the write succeeds, so a failed save still counts
                 ' as unsaved.
                 If AppState.TryWriteText(gCode, .FileName) Then
-                    DesignCode = gCode
+                    SavedHtml = gCode
                 End If
                 ' AppState.CurrentFilePath is set only for an untitled document, so Save As on an open file
                 ' leaves Save pointing at the original path.
@@ -605,79 +602,79 @@ Partial Public Class Form1
     Private Sub SkinOffice2010Blue(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2010BlueMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteOffice2010Blue
-        SetSystemSkin(CType(sender, ToolStripMenuItem))
-        ' The setting is written after the palette is applied; UI_Load reads it back to pick the
-        ' skin at startup.
+        UncheckOtherSkins(CType(sender, ToolStripMenuItem))
+        ' The setting is written after the palette is applied; Form1_Load reads it back to pick
+        ' the skin at startup.
         AppState.Settings.SetSkin(StringResources.ResolveString(1783981785))
     End Sub
 
     Private Sub SkinOffice2010Silver(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2010SilverMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteOffice2010Silver
-        SetSystemSkin(CType(sender, ToolStripMenuItem))
+        UncheckOtherSkins(CType(sender, ToolStripMenuItem))
         AppState.Settings.SetSkin(StringResources.ResolveString(1783981761))
     End Sub
 
     Private Sub SkinOffice2010Black(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2010BlackMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteOffice2010Black
-        SetSystemSkin(CType(sender, ToolStripMenuItem))
+        UncheckOtherSkins(CType(sender, ToolStripMenuItem))
         AppState.Settings.SetSkin(StringResources.ResolveString(1783981769))
     End Sub
 
     Private Sub SkinOffice2007Blue(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2007BlueMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteOffice2007Blue
-        SetSystemSkin(CType(sender, ToolStripMenuItem))
+        UncheckOtherSkins(CType(sender, ToolStripMenuItem))
         AppState.Settings.SetSkin(StringResources.ResolveString(1783983737))
     End Sub
 
     Private Sub SkinOffice2007Silver(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2007SilverMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteOffice2007Silver
-        SetSystemSkin(CType(sender, ToolStripMenuItem))
+        UncheckOtherSkins(CType(sender, ToolStripMenuItem))
         AppState.Settings.SetSkin(StringResources.ResolveString(1783983713))
     End Sub
 
     Private Sub SkinOffice2007Black(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2007BlackMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteOffice2007Black
-        SetSystemSkin(CType(sender, ToolStripMenuItem))
+        UncheckOtherSkins(CType(sender, ToolStripMenuItem))
         AppState.Settings.SetSkin(StringResources.ResolveString(1783983721))
     End Sub
 
     Private Sub SkinOffice2003(ByVal sender As Object, ByVal e As System.EventArgs) Handles Office2003MenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteProfessionalOffice2003
-        SetSystemSkin(CType(sender, ToolStripMenuItem))
+        UncheckOtherSkins(CType(sender, ToolStripMenuItem))
         AppState.Settings.SetSkin(StringResources.ResolveString(1783984017))
     End Sub
 
     Private Sub SkinSparkleBlue(ByVal sender As Object, ByVal e As System.EventArgs) Handles SparkleBlueMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteSparkleBlue
-        SetSystemSkin(CType(sender, ToolStripMenuItem))
+        UncheckOtherSkins(CType(sender, ToolStripMenuItem))
         AppState.Settings.SetSkin(StringResources.ResolveString(1783984025))
     End Sub
 
     Private Sub SkinSparkleOrange(ByVal sender As Object, ByVal e As System.EventArgs) Handles SparkleOrangeMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteSparkleOrange
-        SetSystemSkin(CType(sender, ToolStripMenuItem))
+        UncheckOtherSkins(CType(sender, ToolStripMenuItem))
         AppState.Settings.SetSkin(StringResources.ResolveString(1783984001))
     End Sub
 
     Private Sub SkinSparklePurple(ByVal sender As Object, ByVal e As System.EventArgs) Handles SparklePurpleMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteSparklePurple
-        SetSystemSkin(CType(sender, ToolStripMenuItem))
+        UncheckOtherSkins(CType(sender, ToolStripMenuItem))
         AppState.Settings.SetSkin(StringResources.ResolveString(1783972321))
     End Sub
 
     Private Sub SkinSystem(ByVal sender As Object, ByVal e As System.EventArgs) Handles SystemMenuItem.Click
         Control.CheckForIllegalCrossThreadCalls = False
         KryptonManager.GlobalPalette = ComponentFactory.Krypton.Toolkit.KryptonManager.PaletteProfessionalSystem
-        SetSystemSkin(CType(sender, ToolStripMenuItem))
+        UncheckOtherSkins(CType(sender, ToolStripMenuItem))
         AppState.Settings.SetSkin(StringResources.ResolveString(1783984009))
     End Sub
 
@@ -685,7 +682,7 @@ Partial Public Class Form1
     ''' Sets the named property to False on every other menu item in the skin list. Separators have
     ''' a different type and are skipped, and the clicked item is left alone.
     ''' </summary>
-    Private Sub SetSystemSkin(ByVal menu As System.Windows.Forms.ToolStripMenuItem)
+    Private Sub UncheckOtherSkins(ByVal menu As System.Windows.Forms.ToolStripMenuItem)
         For Each n As Object In SkinMenuItem.DropDownItems
             If n.GetType() Is menu.GetType() Then
                 If n IsNot menu Then
@@ -703,21 +700,21 @@ Partial Public Class Form1
         Process.Start(StringResources.ResolveString(1783982199))
     End Sub
 
-    Private Sub SoWebSite(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebsiteMenuItem.Click
+    Private Sub OpenWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebsiteMenuItem.Click
         Process.Start(StringResources.ResolveString(1783982514))
     End Sub
 
 #End Region
 
-    Private Sub OnOffFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
-        Dim bAnsweer As Boolean
-        bAnsweer = Me.CheckSaveCode
-        If bAnsweer = False Then
+    Private Sub CloseFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
+        Dim answer As Boolean
+        answer = Me.CheckSaveCode
+        If answer = False Then
             Exit Sub
         Else
             ' Closing returns the editor to the page that was loaded at startup if it loaded,
             ' otherwise to the other page.
-            If Me.lastPopUP Then
+            If Me.startPageLoaded Then
                 AppState.Editor.GetEditor.Navigate(StringResources.ResolveString(1783984100))
             Else
                 AppState.Editor.GetEditor.Navigate(StringResources.ResolveString(1783982537))
@@ -758,7 +755,7 @@ Partial Public Class Form1
 
 
                 If AppState.Settings.GetMemberId() <> String.Empty Then
-                    AppState.TryWriteText(PopUpImage(AppState.Editor.GetEditor.DocumentText), AppState.AppDirectory & StringResources.ResolveString(1783982567))
+                    AppState.TryWriteText(InsertMemberId(AppState.Editor.GetEditor.DocumentText), AppState.AppDirectory & StringResources.ResolveString(1783982567))
                 Else
                     KryptonMessageBox.Show(StringResources.ResolveString(1783982117), AppState.AppCaption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return
@@ -780,7 +777,7 @@ Partial Public Class Form1
     ''' Replaces every placeholder with the stored member ID; it is called only after the ID was
     ''' checked to be non-empty.
     ''' </summary>
-    Private Function PopUpImage(ByVal StrCode As String) As String
+    Private Function InsertMemberId(ByVal StrCode As String) As String
         If StrCode.Contains(StringResources.ResolveString(1783982130)) Then
             Return (StrCode.Replace(StringResources.ResolveString(1783982130), AppState.Settings.GetMemberId()))
         Else
@@ -826,16 +823,16 @@ Partial Public Class Form1
         Process.Start(StringResources.ResolveString(1783972263))
     End Sub
 
-    Private Sub MenuCleanHTML(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CleanHtmlButton.Click
+    Private Sub ToggleCleanHtml(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CleanHtmlButton.Click
         ' The button's own Text is the toggle state: the first label means clean on click, any
-        ' other label means restore the markup saved in CheckCode.
+        ' other label means restore the markup saved in htmlBeforeClean.
         If Me.CleanHtmlButton.Text = StringResources.ResolveString(1783972991) Then
             If AppState.Settings.GetTidyHelpOption() = StringResources.ResolveString(1783981785) Then
                 Dim dlg As New dlgHTMLTidyHelp()
                 dlg.ShowDialog()
             End If
             ' The pre-clean markup is kept so the next click can put it back unchanged.
-            CheckCode = AppState.Editor.GetEditor.DocumentText
+            htmlBeforeClean = AppState.Editor.GetEditor.DocumentText
             Dim strCode As String = AppState.CleanHtml(AppState.Editor.GetEditor.DocumentText)
             AppState.Editor._domDocument.write(strCode)
             AppState.Editor._domDocument.close()
@@ -844,9 +841,9 @@ Partial Public Class Form1
             Me.CleanHtmlButton.Text = StringResources.ResolveString(1783982391)
             Me.CleanHtmlButton.Values.Image = ResourceImages.GetBitmap49()
         Else
-            ' CheckCode is written back before the label changes, because changing the label back
-            ' fires ChangeHTMLbefore, which empties CheckCode.
-            AppState.Editor._domDocument.write(CheckCode)
+            ' htmlBeforeClean is written back before the label changes, because changing the label
+            ' back fires CleanHtmlButton_TextChanged, which empties htmlBeforeClean.
+            AppState.Editor._domDocument.write(htmlBeforeClean)
             AppState.Editor._domDocument.close()
             AppState.Editor.GetEditor.SyncDocument()
             AppState.Editor.GetEditor.RefreshDocument()
@@ -859,9 +856,9 @@ Partial Public Class Form1
     ''' This handler clears the clean-HTML backup whenever the button label returns to its first
     ''' value, so opening, creating, closing or undoing a document throws away any pending restore.
     ''' </summary>
-    Private Sub ChangeHTMLbefore(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CleanHtmlButton.TextChanged
+    Private Sub CleanHtmlButton_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CleanHtmlButton.TextChanged
         If Me.CleanHtmlButton.Text = StringResources.ResolveString(1783972991) Then
-            CheckCode = String.Empty
+            htmlBeforeClean = String.Empty
         End If
     End Sub
 

@@ -77,7 +77,7 @@ Public Class FormTests
             Try
                 ' As OpenFile leaves it: the file's path and its text as the baseline.
                 AppState.CurrentFilePath = Path.Combine(dir.Path, "nofolder", "ad.html")
-                GetType(Form1).GetField("DesignCode", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, "<p>as opened</p>")
+                GetType(Form1).GetField("SavedHtml", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, "<p>as opened</p>")
                 form.SaveButton.Enabled = True
                 form.SaveButton.PerformClick()
                 Assert.Equal({"Error Writing File."}, closer.Messages)
