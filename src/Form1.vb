@@ -370,7 +370,7 @@ Partial Public Class Form1
                     .GetEditorContainer.TopToolStripPanel.Visible = False
                 End If
                 AppState.Editor.GetEditor.SyncDocument()
-                AppState.Editor.GetEditor.RefreshDocument()
+                AppState.Editor.GetEditor.RefreshToolbar()
             End With
         End If
     End Sub
@@ -423,7 +423,7 @@ Partial Public Class Form1
             OnRadioButton.Checked = True
         Else
             AppState.Editor.GetEditor.SyncDocument()
-            AppState.Editor.GetEditor.RefreshDocument()
+            AppState.Editor.GetEditor.RefreshToolbar()
         End If
         CleanHtmlButton.Text = StringResources.ResolveString(1783972991)
         CleanHtmlButton.Values.Image = ResourceImages.GetBitmap10()
@@ -459,7 +459,7 @@ Partial Public Class Form1
                         OnRadioButton.Checked = True
                     Else
                         AppState.Editor.GetEditor.SyncDocument()
-                        AppState.Editor.GetEditor.RefreshDocument()
+                        AppState.Editor.GetEditor.RefreshToolbar()
                     End If
 
                     Me.ResetStatusBar()
@@ -594,7 +594,7 @@ Partial Public Class Form1
         End If
         ' This runs even when the dialog is cancelled and the document was not rewritten.
         AppState.Editor.GetEditor.SyncDocument()
-        AppState.Editor.GetEditor.RefreshDocument()
+        AppState.Editor.GetEditor.RefreshToolbar()
     End Sub
 
 #Region "Skins"
@@ -837,7 +837,7 @@ Partial Public Class Form1
             AppState.Editor._domDocument.write(strCode)
             AppState.Editor._domDocument.close()
             AppState.Editor.GetEditor.SyncDocument()
-            AppState.Editor.GetEditor.RefreshDocument()
+            AppState.Editor.GetEditor.RefreshToolbar()
             Me.CleanHtmlButton.Text = StringResources.ResolveString(1783982391)
             Me.CleanHtmlButton.Values.Image = ResourceImages.GetBitmap49()
         Else
@@ -846,7 +846,7 @@ Partial Public Class Form1
             AppState.Editor._domDocument.write(htmlBeforeClean)
             AppState.Editor._domDocument.close()
             AppState.Editor.GetEditor.SyncDocument()
-            AppState.Editor.GetEditor.RefreshDocument()
+            AppState.Editor.GetEditor.RefreshToolbar()
             Me.CleanHtmlButton.Text = StringResources.ResolveString(1783972991)
             Me.CleanHtmlButton.Values.Image = ResourceImages.GetBitmap10()
         End If

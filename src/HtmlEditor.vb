@@ -74,11 +74,11 @@ Partial Public NotInheritable Class HtmlEditor
         Dim ff = GetFontFamily()
 
         If ff Is Nothing Then Exit Sub
-        Dim str = ff.Name
-        If str <> cmbFont.Text Then
+        Dim fontName = ff.Name
+        If fontName <> cmbFont.Text Then
             ' FindString returns -1 for a font not in the list. That clears the selection and is
             ' stored as the fallback for cmbFont_Leave.
-            cmbFont.SelectedIndex = (cmbFont.FindString(str))
+            cmbFont.SelectedIndex = cmbFont.FindString(fontName)
             _selectedFontIndex = cmbFont.SelectedIndex
         End If
 
@@ -97,9 +97,9 @@ Partial Public NotInheritable Class HtmlEditor
         ' throws if the command value is not a whole number from 0 to 255.
         Dim sizeValue As Object = CallByName(Editor.Document.DomDocument, StringResources.ResolveString(1783986363), CallType.Get, StringResources.ResolveString(1783986387))
         If sizeValue Is Nothing Then Exit Sub
-        Dim Size As Byte = CByte(sizeValue.ToString())
-        If Size.ToString <> cmbFontSize.Text Then
-            cmbFontSize.SelectedIndex = cmbFontSize.FindString(Size.ToString())
+        Dim fontSize As Byte = CByte(sizeValue.ToString())
+        If fontSize.ToString <> cmbFontSize.Text Then
+            cmbFontSize.SelectedIndex = cmbFontSize.FindString(fontSize.ToString())
         End If
 
     End Sub
@@ -488,7 +488,7 @@ Partial Public NotInheritable Class HtmlEditor
                     .Text = StringResources.ResolveString(1783986608)
                     If Editor.GetSelectionKind() = RichTextBrowser.SelectionKind.Text Then
                         Dim textRange As IHTMLTxtRange = TryCast(CallByName(CallByName(Editor.Document.DomDocument, StringResources.ResolveString(1783972912), CallType.Get), StringResources.ResolveString(1783972896), CallType.Get), IHTMLTxtRange)
-                        Dim anchor As IHTMLAnchorElement = CType(FindAnchor(textRange.parentElement()), IHTMLAnchorElement)
+                        Dim anchor As IHTMLAnchorElement = FindAnchor(textRange.parentElement())
                         If anchor IsNot Nothing Then
                             .GetTargetCombo.SelectedIndex = .GetTargetCombo.FindString(anchor.target)
                             Dim htmlText As String = anchor.href
@@ -511,7 +511,7 @@ Partial Public NotInheritable Class HtmlEditor
                         ' Only a control selection whose common parent's markup starts with
                         ' 1783986597 is read or linked; other controls are left alone.
                         If controlRange.commonParentElement().outerHTML.ToLower().StartsWith(StringResources.ResolveString(1783986597)) Then
-                            Dim imageAnchor As IHTMLAnchorElement = CType(FindAnchor(controlRange.commonParentElement().parentElement), IHTMLAnchorElement)
+                            Dim imageAnchor As IHTMLAnchorElement = FindAnchor(controlRange.commonParentElement().parentElement)
                             If imageAnchor IsNot Nothing Then
                                 .GetTargetCombo.SelectedIndex = .GetTargetCombo.FindString(imageAnchor.target)
                                 Dim href As String = imageAnchor.href
@@ -540,13 +540,13 @@ Partial Public NotInheritable Class HtmlEditor
                         ' Target index 0 means no target. A new link gets none, and an edited link
                         ' has its old target cleared.
                         If .GetTargetCombo.SelectedIndex > 0 Then
-                            Dim newAnchor As IHTMLAnchorElement = CType(FindAnchor(createRange.parentElement()), IHTMLAnchorElement)
+                            Dim newAnchor As IHTMLAnchorElement = FindAnchor(createRange.parentElement())
                             If newAnchor IsNot Nothing Then
                                 newAnchor.target = .GetTargetCombo.Text
                             End If
                         Else
                             If tstLink.ToolTipText = StringResources.ResolveString(1783972946) Then
-                                Dim oldAnchor As IHTMLAnchorElement = CType(FindAnchor(createRange.parentElement()), IHTMLAnchorElement)
+                                Dim oldAnchor As IHTMLAnchorElement = FindAnchor(createRange.parentElement())
                                 If oldAnchor IsNot Nothing Then
                                     oldAnchor.target = Nothing
                                 End If
@@ -564,7 +564,7 @@ Partial Public NotInheritable Class HtmlEditor
                             control.execCommand(StringResources.ResolveString(1783986640), False, .GetUrlTextBox.Text.Trim())
 
                             If .GetTargetCombo.SelectedIndex > 0 Then
-                                Dim imageLink As IHTMLAnchorElement = CType(FindAnchor(control.commonParentElement().parentElement), IHTMLAnchorElement)
+                                Dim imageLink As IHTMLAnchorElement = FindAnchor(control.commonParentElement().parentElement)
                                 If imageLink IsNot Nothing Then
                                     imageLink.target = .GetTargetCombo.Text
                                 End If
@@ -589,7 +589,7 @@ Partial Public NotInheritable Class HtmlEditor
     ''' Walks up at most 100 ancestors looking for the anchor tag and returns Nothing if none is
     ''' found. The Byte counter cannot overflow because the loop stops at 100.
     ''' </summary>
-    Private Function FindAnchor(ByVal element As IHTMLElement) As Object
+    Private Function FindAnchor(ByVal element As IHTMLElement) As IHTMLAnchorElement
 
         Dim anchor As IHTMLAnchorElement = Nothing
         Dim depth As Byte = 0
@@ -834,15 +834,13 @@ Partial Public NotInheritable Class HtmlEditor
 
         ' Create the browser
         Editor = New RichTextBrowser()
-        Editor.Ribbon = Me
+        Editor.OwnerEditor = Me
 
         ' Host the color buttons in the toolbar
-        Dim kc As New ToolStripControlHost(btnFontColor)
         ' Indexes 8 and 9 fall between ToolStripSeparator4 (index 7) and ToolStripSeparator2, so
         ' the two colour buttons sit right after the strike-through group.
-        ToolStrip2.Items.Insert(8, kc)
-        Dim kd As New ToolStripControlHost(btnHighlightColor)
-        ToolStrip2.Items.Insert(9, kd)
+        ToolStrip2.Items.Insert(8, New ToolStripControlHost(btnFontColor))
+        ToolStrip2.Items.Insert(9, New ToolStripControlHost(btnHighlightColor))
 
         ' Set WebBrowser
         ResetPage()
@@ -860,8 +858,6 @@ Partial Public NotInheritable Class HtmlEditor
         fontSizes.Add(StringResources.ResolveString(1783983713))
         fontSizes.Add(StringResources.ResolveString(1783983721))
         fontSizes.Add(StringResources.ResolveString(1783984017))
-
-        fontSizes = Nothing
 
         ' Index 2 is the third of the seven sizes added above.
         cmbFontSize.SelectedIndex = 2
@@ -1093,27 +1089,27 @@ Partial Public NotInheritable Class HtmlEditor
         If Editor.GetSelectionKind() = RichTextBrowser.SelectionKind.Control Then
 
             Dim selection As IHTMLSelectionObject = CType(Editor.Document.DomDocument, IHTMLDocument2).selection
-            Dim td As IHTMLControlRange = CType(selection.createRange(), IHTMLControlRange)
+            Dim controlRange As IHTMLControlRange = CType(selection.createRange(), IHTMLControlRange)
 
-            If td.commonParentElement().outerHTML.ToLower().StartsWith(StringResources.ResolveString(1783986597)) Then
+            If controlRange.commonParentElement().outerHTML.ToLower().StartsWith(StringResources.ResolveString(1783986597)) Then
 
                 Dim imageDialog As New _Ebay_Ad_Maker.dlgInsertImage
                 With imageDialog
-                    .ResultHtml = td.commonParentElement().outerHTML
+                    .ResultHtml = controlRange.commonParentElement().outerHTML
                     If .ShowDialog() <> DialogResult.None Then
-                        td.commonParentElement().outerHTML = .ResultHtml
+                        controlRange.commonParentElement().outerHTML = .ResultHtml
                         .Close()
                     End If
                 End With
 
-            ElseIf If(td.commonParentElement().id, String.Empty).StartsWith(StringResources.ResolveString(1783986740)) Then ' TextArea
+            ElseIf If(controlRange.commonParentElement().id, String.Empty).StartsWith(StringResources.ResolveString(1783986740)) Then ' TextArea
 
                 Dim box As New _Ebay_Ad_Maker.dlgBox
                 With box
-                    ._sourceTag = td.commonParentElement().id
-                    ._templateText = td.commonParentElement().outerHTML
+                    ._sourceTag = controlRange.commonParentElement().id
+                    ._templateText = controlRange.commonParentElement().outerHTML
                     If .ShowDialog() = DialogResult.OK Then
-                        td.commonParentElement().outerHTML = ._templateText
+                        controlRange.commonParentElement().outerHTML = ._templateText
                         .Close()
                     End If
                 End With
@@ -1134,31 +1130,31 @@ Partial Public NotInheritable Class HtmlEditor
     ''' </summary>
     Private Function FindUnusedIndex(ByVal content As String, ByVal propertyName As String) As Integer
 
-        Dim ft As String = StringResources.ResolveString(1783986732) & propertyName
+        Dim marker As String = StringResources.ResolveString(1783986732) & propertyName
         ' The seed 0 makes the list one entry longer than the number of found values, so 1 to
-        ' fl.Count always holds a free number and the loop returns from inside.
-        Dim fl As New List(Of Integer) From {0}
-        Dim Index As Integer = 0
+        ' usedNumbers.Count always holds a free number and the loop returns from inside.
+        Dim usedNumbers As New List(Of Integer) From {0}
+        Dim position As Integer = 0
 
         Do
             ' InStr is 1-based and returns 0 when no match is left, which ends the scan. Starting
-            ' at Index + 1 skips the match just found.
-            Index = InStr(Index + 1, content, ft)
+            ' at position + 1 skips the match just found.
+            position = InStr(position + 1, content, marker)
 
-            If Index > 0 Then
-                Dim ga = InStr(Index, content, StringResources.ResolveString(1783986030)) + propertyName.Length
-                Dim fx = content.Substring(ga, InStr(Index, content, StringResources.ResolveString(1783975786)) - ga)
+            If position > 0 Then
+                Dim valueStart = InStr(position, content, StringResources.ResolveString(1783986030)) + propertyName.Length
+                Dim valueText = content.Substring(valueStart, InStr(position, content, StringResources.ResolveString(1783975786)) - valueStart)
                 ' CInt throws if the text between the two markers is not a number once quotes are
                 ' trimmed. A repeated value only lengthens the list.
-                Dim fs = CInt(fx.Trim(""""c))
-                fl.Add(fs)
+                Dim number = CInt(valueText.Trim(""""c))
+                usedNumbers.Add(number)
             Else
                 Exit Do
             End If
         Loop
 
-        For i As Integer = 1 To fl.Count
-            If Not fl.Contains(i) Then
+        For i As Integer = 1 To usedNumbers.Count
+            If Not usedNumbers.Contains(i) Then
                 Return i
             End If
         Next i

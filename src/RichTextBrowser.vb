@@ -4,8 +4,8 @@ Partial Public NotInheritable Class HtmlEditor
 
     ''' <summary>
     ''' The editor's WebBrowser. It reads the selection kind from the MSHTML document and keeps the
-    ''' tool bar of its Ribbon in step with the caret. Where the browser has no MSHTML document,
-    ''' the casts give Nothing and these members leave the tool bar as it is.
+    ''' tool bar of its OwnerEditor in step with the caret. Where the browser has no MSHTML
+    ''' document, the casts give Nothing and these members leave the tool bar as it is.
     ''' </summary>
     Friend Class RichTextBrowser
         Inherits WebBrowser
@@ -17,12 +17,12 @@ Partial Public NotInheritable Class HtmlEditor
         End Enum
 
         ' The editor whose tool bar follows this browser
-        Friend Ribbon As HtmlEditor
+        Friend OwnerEditor As HtmlEditor
         Private _hookedDocument As HtmlDocument
 
         Friend Function GetSelectionKind() As SelectionKind
-            If Ribbon._domDocument Is Nothing Then Return SelectionKind.None
-            Select Case Ribbon._domDocument.selection.type
+            If OwnerEditor._domDocument Is Nothing Then Return SelectionKind.None
+            Select Case OwnerEditor._domDocument.selection.type
                 Case "Text"
                     Return SelectionKind.Text
                 Case "Control"
@@ -36,14 +36,14 @@ Partial Public NotInheritable Class HtmlEditor
         ''' follows the caret.
         ''' </summary>
         Friend Sub AttachDocumentEvent()
-            RemoveHandler DocumentCompleted, AddressOf OnDocumentCompleted
-            AddHandler DocumentCompleted, AddressOf OnDocumentCompleted
+            RemoveHandler DocumentCompleted, AddressOf HandleDocumentCompleted
+            AddHandler DocumentCompleted, AddressOf HandleDocumentCompleted
             SyncDocument()
         End Sub
 
-        Private Sub OnDocumentCompleted(ByVal sender As Object, ByVal e As WebBrowserDocumentCompletedEventArgs)
+        Private Sub HandleDocumentCompleted(ByVal sender As Object, ByVal e As WebBrowserDocumentCompletedEventArgs)
             SyncDocument()
-            RefreshDocument()
+            RefreshToolbar()
         End Sub
 
         ''' <summary>
@@ -52,7 +52,7 @@ Partial Public NotInheritable Class HtmlEditor
         ''' </summary>
         Friend Sub SyncDocument()
             If Document Is Nothing Then Return
-            Ribbon._domDocument = TryCast(Document.DomDocument, IHTMLDocument2)
+            OwnerEditor._domDocument = TryCast(Document.DomDocument, IHTMLDocument2)
             If _hookedDocument IsNot Nothing Then
                 _hookedDocument.DetachEventHandler("onmouseup", AddressOf OnCaretMoved)
                 _hookedDocument.DetachEventHandler("onkeyup", AddressOf OnCaretMoved)
@@ -63,15 +63,15 @@ Partial Public NotInheritable Class HtmlEditor
         End Sub
 
         Private Sub OnCaretMoved(ByVal sender As Object, ByVal e As EventArgs)
-            RefreshDocument()
+            RefreshToolbar()
         End Sub
 
         ''' <summary>
         ''' Sets the tool bar from the document's state at the caret.
         ''' </summary>
-        Friend Sub RefreshDocument()
-            If Ribbon._domDocument Is Nothing Then Return
-            With Ribbon
+        Friend Sub RefreshToolbar()
+            If OwnerEditor._domDocument Is Nothing Then Return
+            With OwnerEditor
                 .SyncFontNameSelection()
                 .SyncFontSizeSelection()
                 .tstBold.Checked = .IsBold()

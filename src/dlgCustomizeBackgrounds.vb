@@ -284,7 +284,7 @@ Public Class dlgCustomizeBackgrounds
             AppState.Editor._domDocument.write(text)
             AppState.Editor._domDocument.close()
             AppState.Editor.Editor.SyncDocument()
-            AppState.Editor.Editor.RefreshDocument()
+            AppState.Editor.Editor.RefreshToolbar()
         End If
 
     End Sub

@@ -72,7 +72,7 @@ Public Class dlgTemplate
         My.Forms.Form1.SetEditingEnabled(AppState.IsEditingEnabled)
         If (My.Forms.Form1.OnRadioButton.Checked) Then
             AppState.Editor.Editor.SyncDocument()
-            AppState.Editor.Editor.RefreshDocument()
+            AppState.Editor.Editor.RefreshToolbar()
         Else
             My.Forms.Form1.OnRadioButton.Checked = True
         End If

@@ -240,7 +240,7 @@ Public Class EditDialogTests
         ' the tool bar refresh after the write needs MSHTML, so the browser reports to an editor
         ' without a document, which skips it.
         AppState.Editor = New HtmlEditor With {._domDocument = doc}
-        AppState.Editor.Editor = New HtmlEditor.RichTextBrowser With {.Ribbon = New HtmlEditor}
+        AppState.Editor.Editor = New HtmlEditor.RichTextBrowser With {.OwnerEditor = New HtmlEditor}
         Try
             Using closer As New ModalCloser()
                 Dim dlg As New dlgCustomizeBackgrounds

@@ -72,7 +72,7 @@ Public Class FormTests
     Public Sub Form1_FailedSave_LeavesTheEditsUnsaved_AndStopsTheCaller()
         Using dir As New TempAppDirectory(), closer As New ModalCloser()
             AppState.Editor = New HtmlEditor
-            AppState.Editor.Editor = New HtmlEditor.RichTextBrowser With {.Ribbon = AppState.Editor}
+            AppState.Editor.Editor = New HtmlEditor.RichTextBrowser With {.OwnerEditor = AppState.Editor}
             Dim form As New Form1
             Try
                 ' As OpenFile leaves it: the file's path and its text as the baseline.
