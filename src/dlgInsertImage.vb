@@ -13,38 +13,38 @@ Public Class dlgInsertImage
 
         'insert link if needed
         If UrlTextBox.Text.ToLower.Contains("[link]") Then
-            Dim _temp As String = AppState.DownloadText(UrlTextBox.Text.Trim)
+            Dim linkText As String = AppState.DownloadText(UrlTextBox.Text.Trim)
             ' An empty download, or one that names no address, leaves the URL as typed.
-            If _temp <> String.Empty Then
-                _temp = HS_URL(_temp)
-                If _temp <> String.Empty Then UrlTextBox.Text = _temp
+            If linkText <> String.Empty Then
+                linkText = FindLinkUrl(linkText)
+                If linkText <> String.Empty Then UrlTextBox.Text = linkText
             End If
         End If
 
-        Dim _args As String
+        Dim alignAttribute As String
         If AlignmentComboBox.Text = "(Default)" Then
-            _args = String.Empty
+            alignAttribute = String.Empty
         Else
-            _args = " align=""" & AlignmentComboBox.Text.ToLower & """"
+            alignAttribute = " align=""" & AlignmentComboBox.Text.ToLower & """"
         End If
 
-        Dim _vspace As String
+        Dim vspaceAttribute As String
         If CInt(VerticalNumeric.Value) = 0 Then
-            _vspace = String.Empty
+            vspaceAttribute = String.Empty
         Else
-            _vspace = " vspace=""" & VerticalNumeric.Value.ToString & """"
+            vspaceAttribute = " vspace=""" & VerticalNumeric.Value.ToString & """"
         End If
 
-        Dim _dimensions As String = String.Empty
+        Dim sizeAttributes As String = String.Empty
         If CustomSizeRadio.Checked Then
-            _dimensions = " width=" & ControlChars.Quote & "" & WidthNumeric.Value.ToString & """ height=""" & HeightNumeric.Value.ToString & " " & ControlChars.Quote
+            sizeAttributes = " width=" & ControlChars.Quote & WidthNumeric.Value.ToString & """ height=""" & HeightNumeric.Value.ToString & " " & ControlChars.Quote
         End If
 
-        ResultHtml = "<img" & _dimensions & _
+        ResultHtml = "<img" & sizeAttributes & _
             " border=""" & BorderNumeric.Value.ToString & _
             """ hspace=""" & HorizontalNumeric.Value.ToString & _
             """ alt=""" & AltTextBox.Text & _
-            """" & _vspace & _args & _
+            """" & vspaceAttribute & alignAttribute & _
             " src=""" & UrlTextBox.Text & _
             """ />"
 
@@ -59,36 +59,36 @@ Public Class dlgInsertImage
         Me.Close()
     End Sub
 
-    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim _value As String
+    Private Sub dlgInsertImage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim widthValue As String
 
         If ResultHtml = String.Empty Then
             ActualSizeRadio.Checked = True
             ' Index 5 is "Middle" in the designer's item list.
             AlignmentComboBox.SelectedIndex = 5
         Else
-            UrlTextBox.Text = return_attribute_value("src")
-            AltTextBox.Text = return_attribute_value("alt")
+            UrlTextBox.Text = ReadAttribute("src")
+            AltTextBox.Text = ReadAttribute("alt")
 
             ' FindString is a case-insensitive prefix match and returns -1 when nothing matches,
             ' which leaves no item selected.
-            AlignmentComboBox.SelectedIndex = AlignmentComboBox.FindString(return_attribute_value("align"))
+            AlignmentComboBox.SelectedIndex = AlignmentComboBox.FindString(ReadAttribute("align"))
 
             ' VB passes the property through a temporary and writes it back, so a missing or
             ' unparsable value sets the control to zero.
-            Decimal.TryParse(return_attribute_value("border"), BorderNumeric.Value)
-            Decimal.TryParse(return_attribute_value("hspace"), HorizontalNumeric.Value)
-            Decimal.TryParse(return_attribute_value("vspace"), VerticalNumeric.Value)
+            Decimal.TryParse(ReadAttribute("border"), BorderNumeric.Value)
+            Decimal.TryParse(ReadAttribute("hspace"), HorizontalNumeric.Value)
+            Decimal.TryParse(ReadAttribute("vspace"), VerticalNumeric.Value)
 
             'width & height
-            _value = return_property_value("width")
-            If _value = String.Empty Then
+            widthValue = ReadProperty("width")
+            If widthValue = String.Empty Then
                 ActualSizeRadio.Checked = True
             Else
                 CustomSizeRadio.Checked = True
 
-                Decimal.TryParse(_value, WidthNumeric.Value)
-                Decimal.TryParse(return_property_value("height"), HeightNumeric.Value)
+                Decimal.TryParse(widthValue, WidthNumeric.Value)
+                Decimal.TryParse(ReadProperty("height"), HeightNumeric.Value)
             End If
         End If
 
@@ -102,55 +102,55 @@ Public Class dlgInsertImage
     ''' index of the first value character. For `&lt;img border="2" ...`, the name is at 5, the
     ''' quote at 13, and `" ` at 15, which gives Substring(13, 1) = "2".
     ''' </summary>
-    Private Function return_attribute_value(arg_attribute As String) As String
-        Dim _return_value As String = String.Empty
-        Dim _location_of_attribute As Integer = ResultHtml.ToLower.IndexOf(arg_attribute)
+    Private Function ReadAttribute(attributeName As String) As String
+        Dim result As String = String.Empty
+        Dim attributeIndex As Integer = ResultHtml.ToLower.IndexOf(attributeName)
 
-        If _location_of_attribute <> -1 Then
-            Dim _value_start_location As Integer = InStr(_location_of_attribute, ResultHtml, """")
-            Dim _value_end_location As Integer = InStr(_value_start_location, ResultHtml, """ ")
-            If _value_end_location <= 0 Then _value_end_location = InStr(_value_start_location, ResultHtml, " ")
+        If attributeIndex <> -1 Then
+            Dim valueStart As Integer = InStr(attributeIndex, ResultHtml, """")
+            Dim valueEnd As Integer = InStr(valueStart, ResultHtml, """ ")
+            If valueEnd <= 0 Then valueEnd = InStr(valueStart, ResultHtml, " ")
 
-            If _value_end_location > 0 Then
-                _return_value = ResultHtml.Substring(_value_start_location, _value_end_location - _value_start_location - 1)
-                _return_value = _return_value.Trim.Trim(""""c)
+            If valueEnd > 0 Then
+                result = ResultHtml.Substring(valueStart, valueEnd - valueStart - 1)
+                result = result.Trim.Trim(""""c)
             End If
         End If
 
-        Return _return_value
+        Return result
     End Function
 
-    Private Function return_property_value(arg_property As String) As String
-        Dim _return_value As String = String.Empty
-        Dim _location_of_property As Integer = ResultHtml.ToLower.IndexOf(arg_property)
+    Private Function ReadProperty(propertyName As String) As String
+        Dim result As String = String.Empty
+        Dim propertyIndex As Integer = ResultHtml.ToLower.IndexOf(propertyName)
 
-        If _location_of_property <> -1 Then
-            Dim _value_start_location As Integer = InStr(_location_of_property + 1, ResultHtml, """")
-            Dim _value_end_location As Integer = InStr(_value_start_location, ResultHtml, " ")
-            If _value_end_location > 0 Then
-                _return_value = ResultHtml.Substring(_value_start_location, _value_end_location - _value_start_location - 1).Trim(""""c)
+        If propertyIndex <> -1 Then
+            Dim valueStart As Integer = InStr(propertyIndex + 1, ResultHtml, """")
+            Dim valueEnd As Integer = InStr(valueStart, ResultHtml, " ")
+            If valueEnd > 0 Then
+                result = ResultHtml.Substring(valueStart, valueEnd - valueStart - 1).Trim(""""c)
             End If
         Else
-            If arg_property = "height" Then
-                _return_value = return_attribute_value(String.Empty)
+            If propertyName = "height" Then
+                result = ReadAttribute(String.Empty)
             End If
         End If
 
-        Return _return_value
+        Return result
     End Function
 
     ''' <summary>
     ''' Returns the text after the first "[LINK]" up to the next space, with quotes trimmed. It
     ''' returns empty when there is no marker or no later space.
     ''' </summary>
-    Private Function HS_URL(ByVal arg_value As String) As String
-        Dim _array() As String = Split(arg_value, "[LINK]")
+    Private Function FindLinkUrl(ByVal pageText As String) As String
+        Dim parts() As String = Split(pageText, "[LINK]")
 
-        If _array.Length > 1 Then
-            Dim i As Integer = _array(1).IndexOf(" ")
+        If parts.Length > 1 Then
+            Dim i As Integer = parts(1).IndexOf(" ")
 
             If i > 0 Then
-                Return _array(1).Substring(0, i).Trim(""""c)
+                Return parts(1).Substring(0, i).Trim(""""c)
             Else
                 Return String.Empty
             End If
@@ -162,7 +162,7 @@ Public Class dlgInsertImage
 
 #End Region
 
-    Private Sub linkInsertImage_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertImageLink.LinkClicked
+    Private Sub InsertImageLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertImageLink.LinkClicked
         Process.Start("Brmemnd215.efv")
     End Sub
 
@@ -170,7 +170,7 @@ Public Class dlgInsertImage
     ''' Unchecking Actual also raises this event, so it covers both radios. Width and height are
     ''' editable only in custom mode.
     ''' </summary>
-    Private Sub rdbCustom_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualSizeRadio.CheckedChanged
+    Private Sub ActualSizeRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualSizeRadio.CheckedChanged
         WidthNumeric.Enabled = CustomSizeRadio.Checked
         HeightNumeric.Enabled = CustomSizeRadio.Checked
     End Sub
