@@ -529,8 +529,8 @@ Partial Public Class Form1
                 If AppState.TryWriteText(gCode, .FileName) Then
                     SavedHtml = gCode
                 End If
-                ' AppState.CurrentFilePath is set only for an untitled document, so Save As on an open file
-                ' leaves Save pointing at the original path.
+                ' AppState.CurrentFilePath is set only for an untitled document, so Save As on an open
+                ' file leaves Save pointing at the original path.
                 If AppState.CurrentFilePath = String.Empty Then
 
                     AppState.CurrentFilePath = .FileName
@@ -732,8 +732,8 @@ Partial Public Class Form1
             Me.UndoAllButton.Enabled = False
             Me.CleanHtmlButton.Text = StringResources.ResolveString(1783972991)
             Me.CleanHtmlButton.Values.Image = ResourceImages.GetBitmap10()
-            ' Clearing AppState.CurrentFilePath makes later CheckSaveCode calls skip the prompt and disables
-            ' saving in place.
+            ' Clearing AppState.CurrentFilePath makes later CheckSaveCode calls skip the prompt and
+            ' disables saving in place.
             AppState.CurrentFilePath = String.Empty
             Me.Text = AppState.AppCaption
         End If

@@ -3,9 +3,9 @@ Imports ComponentFactory.Krypton.Toolkit
 Public Class dlgCustomizeBackgrounds
 
     Private myTable As DataTable
-    Private items As List(Of String) = Nothing
-    Private codes As List(Of String) = Nothing
-    Private currentText As String = String.Empty
+    Private cellSnippets As List(Of String) = Nothing
+    Private cellTemplates As List(Of String) = Nothing
+    Private loadedHtml As String = String.Empty
     Friend _htmlContent As String = String.Empty
     Private loaded As Boolean = False
 
@@ -20,10 +20,10 @@ Public Class dlgCustomizeBackgrounds
 
     ' What AppState.TakeValue leaves where a cell's background colour stood, and what
     ' TakeQuotedValue leaves where its border colour stood; Apply writes the grid's colours there.
-    Private ReadOnly BG_COLOR_1 As String = StringResources.ResolveString(1783984311)
-    Private Const BG_COLOR_2 As String = "Template Title"
+    Private ReadOnly BackColorMarker As String = StringResources.ResolveString(1783984311)
+    Private Const BorderColorMarker As String = "Template Title"
     ' What AppState.TakeValueOrDefault gives for a cell with no background image.
-    Private Const noBGExpression As String = "from Browser"
+    Private Const NoBackgroundImage As String = "from Browser"
 
     Private Sub OK_Button_Click(sender As System.Object, e As System.EventArgs) Handles OkButton.Click
         ApplyTextChanges()
@@ -34,15 +34,15 @@ Public Class dlgCustomizeBackgrounds
     Private Sub Cancel_Button_Click(sender As System.Object, e As System.EventArgs) Handles CancelButton.Click
         ' Apply writes changes live, so Cancel rewrites the HTML from load. When no cells were
         ' found, nothing was written and nothing is restored.
-        If OkButton.Visible = True Then SetCurrentHTML(currentText)
+        If OkButton.Visible = True Then SetCurrentHTML(loadedHtml)
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
 
     Private Sub dlgCustomizeBackgrounds_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
-        currentText = _htmlContent
+        loadedHtml = _htmlContent
 
-        If _htmlContent.Contains(BG_COLOR_1.Replace("*", String.Empty)) Then
+        If _htmlContent.Contains(BackColorMarker.Replace("*", String.Empty)) Then
 
             myTable = New DataTable
             myTable.Columns.Add(myResources.LABEL, GetType(String))
@@ -52,12 +52,12 @@ Public Class dlgCustomizeBackgrounds
             myTable.Columns.Add("SelectBorderColor", GetType(String))
             myTable.Columns.Add(myResources.BGIMAGE, GetType(String))
             myTable.Columns.Add("SelectBGImage", GetType(String))
-            items = New List(Of String)
-            codes = New List(Of String)
+            cellSnippets = New List(Of String)
+            cellTemplates = New List(Of String)
             ' Get all the table cells for the ad
-            TransferSelectedHTML(_htmlContent)
+            CollectCells(_htmlContent)
             Dim fullCode As String
-            For Each fullCode In items
+            For Each fullCode In cellSnippets
                 Dim buttonCode As String = fullCode
                 Dim dr As DataRow = myTable.NewRow
                 dr(0) = AppState.ExtractQuotedValue(buttonCode)
@@ -68,7 +68,7 @@ Public Class dlgCustomizeBackgrounds
                 dr(5) = AppState.TakeValueOrDefault(buttonCode)
                 dr(6) = "Select"
                 myTable.Rows.Add(dr)
-                codes.Add(buttonCode)
+                cellTemplates.Add(buttonCode)
             Next
             PagesGrid.DataSource = myTable
             ColumnToDatagridviewButtonColumn("SelectBGColor", 2)
@@ -81,8 +81,8 @@ Public Class dlgCustomizeBackgrounds
             End With
             Dim col As DataGridViewColumn
             For Each col In PagesGrid.Columns
-                ' Rows must stay in HTML order, because row index is used as the index into items
-                ' and codes when applying.
+                ' Rows must stay in HTML order, because row index is used as the index into
+                ' cellSnippets and cellTemplates when applying.
                 col.SortMode = DataGridViewColumnSortMode.NotSortable
                 Select Case col.Index
                     Case 1, 2, 3, 4, 6
@@ -94,13 +94,13 @@ Public Class dlgCustomizeBackgrounds
                 ' A cell with no colour gets a blank read-only button, and CellContentClick also
                 ' ignores it, so a colour that is not in the HTML cannot be added here.
                 If (row.Cells(1).Value.ToString = String.Empty) Then
-                    style_as_button(row.Cells(2))
+                    StyleAsBlankButton(row.Cells(2))
                 End If
                 If (row.Cells(3).Value.ToString = String.Empty) Then
-                    style_as_button(row.Cells(4))
+                    StyleAsBlankButton(row.Cells(4))
                 End If
             Next
-            spreadDatgridView()
+            StretchImageColumn()
         Else
             PagesGrid.Visible = False
             ApplyButton.Visible = False
@@ -112,7 +112,7 @@ Public Class dlgCustomizeBackgrounds
     End Sub
 
     ' This styles an empty datagridview cell as a button for setting a background or border color
-    Private Sub style_as_button(ByVal cell As DataGridViewCell)
+    Private Sub StyleAsBlankButton(ByVal cell As DataGridViewCell)
         ' The cast holds only after ColumnToDatagridviewButtonColumn has run for the column.
         Dim buttonCell As KryptonDataGridViewButtonCell = CType(cell, KryptonDataGridViewButtonCell)
         buttonCell.Value = String.Empty
@@ -127,36 +127,36 @@ Public Class dlgCustomizeBackgrounds
             ' button column at the same index. Later code depends on indices 0 to 6 staying in
             ' place.
             .Columns.Remove(colName)
-            Dim ImgCol As New KryptonDataGridViewButtonColumn
-            ImgCol.Name = colName
-            ImgCol.DataPropertyName = colName
-            .Columns.Insert(pos, ImgCol)
+            Dim buttonColumn As New KryptonDataGridViewButtonColumn
+            buttonColumn.Name = colName
+            buttonColumn.DataPropertyName = colName
+            .Columns.Insert(pos, buttonColumn)
         End With
     End Sub
 
     ' This extracts each table cell one at a time so that it can be displayed in datagridview
     ' It is a recursive loop that can handle nested tables
-    Private Sub TransferSelectedHTML(ByVal text As String)
-        Dim pos1 As Integer = text.IndexOf(BG_COLOR_1.Replace("*", String.Empty))
-        Dim remains As String = text.Substring(0, pos1)
+    Private Sub CollectCells(ByVal text As String)
+        Dim markerIndex As Integer = text.IndexOf(BackColorMarker.Replace("*", String.Empty))
+        Dim remains As String = text.Substring(0, markerIndex)
         ' With no CRLF before the marker, the snippet starts at the beginning of the text.
         Dim startPos As Integer = Math.Max(remains.LastIndexOf(vbCrLf), 0)
-        Dim pos2 As Integer = text.Substring(pos1).IndexOf("<td>")
+        Dim cellTagIndex As Integer = text.Substring(markerIndex).IndexOf("<td>")
         ' The snippet runs from the last CRLF before the marker through the first "<td>" after
-        ' it, the cell tag that Apply gives its background. For example, startPos 10, pos1 40 and
-        ' pos2 25 give length 30 + 25 + 4 = 59, covering indices 10 to 68.
-        Dim code As String = text.Substring(startPos, remains.Length - startPos + pos2 + "<td>".Length)
-        items.Add(code)
+        ' it, the cell tag that Apply gives its background. For example, startPos 10, markerIndex 40
+        ' and cellTagIndex 25 give length 30 + 25 + 4 = 59, covering indices 10 to 68.
+        Dim code As String = text.Substring(startPos, remains.Length - startPos + cellTagIndex + "<td>".Length)
+        cellSnippets.Add(code)
         ' Skipping 12 characters past the marker's start keeps the same marker from being found
         ' again. There is one level of recursion per cell.
-        Dim remainder As String = text.Substring(pos1 + 12)
-        If remainder.Contains(BG_COLOR_1.Replace("*", String.Empty)) Then
-            TransferSelectedHTML(remainder)
+        Dim remainder As String = text.Substring(markerIndex + 12)
+        If remainder.Contains(BackColorMarker.Replace("*", String.Empty)) Then
+            CollectCells(remainder)
         End If
     End Sub
 
     ' This makes the background image column in the datagridview stretch to fit all the available space
-    Private Sub spreadDatgridView()
+    Private Sub StretchImageColumn()
         Try
             Dim verticalScrollBarWidth As Integer = 0
             If AppState.HasVerticalScrollBar(PagesGrid) Then verticalScrollBarWidth = SystemInformation.VerticalScrollBarWidth
@@ -171,7 +171,7 @@ Public Class dlgCustomizeBackgrounds
         End Try
     End Sub
 
-    Private Sub DataGridView1_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles PagesGrid.CellContentClick
+    Private Sub PagesGrid_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles PagesGrid.CellContentClick
         If e.RowIndex > -1 AndAlso e.ColumnIndex > -1 Then
             Dim row As DataGridViewRow = PagesGrid.Rows(e.RowIndex)
             Select Case e.ColumnIndex
@@ -215,7 +215,7 @@ Public Class dlgCustomizeBackgrounds
     End Sub
 
     ' Shows the chosen colors as the back color of the color cells
-    Private Sub DataGridView1_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles PagesGrid.CellFormatting
+    Private Sub PagesGrid_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles PagesGrid.CellFormatting
         Select Case e.ColumnIndex
             Case 1
                 ' Empty colour values leave the cell's back colour as it was.
@@ -230,44 +230,43 @@ Public Class dlgCustomizeBackgrounds
         End Select
     End Sub
 
-    Private Sub DataGridView1_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles PagesGrid.ColumnWidthChanged
+    Private Sub PagesGrid_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles PagesGrid.ColumnWidthChanged
         ' loaded stops resizing while columns are still being built. Setting column 5's width
         ' raises this event again, but the second pass computes the same width, so it stops there.
-        If loaded Then spreadDatgridView()
+        If loaded Then StretchImageColumn()
     End Sub
 
-    Private Sub DataGridView1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles PagesGrid.Resize
-        If loaded Then spreadDatgridView()
+    Private Sub PagesGrid_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles PagesGrid.Resize
+        If loaded Then StretchImageColumn()
     End Sub
 
     ' This re-creates the whole ad based on the initial HTML
     Private Sub ApplyTextChanges()
-        Dim text As String
-        Dim currentText As String = String.Empty
+        Dim imageUrl As String
+        Dim cellCode As String = String.Empty
         ' Each apply starts again from the HTML captured at load, not from the last applied
-        ' result, so pressing Apply repeatedly never stacks edits. The local currentText hides the
-        ' field, hence Me.
-        Dim updatedText As String = Me.currentText
-        For index As Integer = 0 To items.Count - 1 Step +1
+        ' result, so pressing Apply repeatedly never stacks edits.
+        Dim updatedText As String = loadedHtml
+        For index As Integer = 0 To cellSnippets.Count - 1
 
-            currentText = codes(index)
+            cellCode = cellTemplates(index)
             ' Re-create the table cell code
-            currentText = currentText.Replace(BG_COLOR_2, PagesGrid.Rows(index).Cells(3).Value.ToString)
-            currentText = currentText.Replace(BG_COLOR_1, PagesGrid.Rows(index).Cells(1).Value.ToString)
-            text = PagesGrid.Rows(index).Cells(5).Value.ToString
+            cellCode = cellCode.Replace(BorderColorMarker, PagesGrid.Rows(index).Cells(3).Value.ToString)
+            cellCode = cellCode.Replace(BackColorMarker, PagesGrid.Rows(index).Cells(1).Value.ToString)
+            imageUrl = PagesGrid.Rows(index).Cells(5).Value.ToString
             ' The no-background expression counts as no image.
-            If text = noBGExpression Then text = String.Empty
+            If imageUrl = NoBackgroundImage Then imageUrl = String.Empty
             ' This is to get rid of unneeded quotes around the background image
-            If Not (codes(index).Contains("background=") OrElse text = String.Empty) Then
-                currentText = currentText.Replace("<td>", "<td background=""" + PagesGrid.Rows(index).Cells(5).Value.ToString + """>")
-            ElseIf text <> String.Empty Then
-                currentText = currentText.Replace("background=", PagesGrid.Rows(index).Cells(5).Value.ToString)
+            If Not (cellTemplates(index).Contains("background=") OrElse imageUrl = String.Empty) Then
+                cellCode = cellCode.Replace("<td>", "<td background=""" + PagesGrid.Rows(index).Cells(5).Value.ToString + """>")
+            ElseIf imageUrl <> String.Empty Then
+                cellCode = cellCode.Replace("background=", PagesGrid.Rows(index).Cells(5).Value.ToString)
             Else
-                currentText = currentText.Replace("background=", ControlChars.Quote & ControlChars.Quote)
+                cellCode = cellCode.Replace("background=", ControlChars.Quote & ControlChars.Quote)
             End If
 
             ' Replace the entire cell code and insert the updated one
-            If currentText <> items(index) Then updatedText = updatedText.Replace(items(index), currentText)
+            If cellCode <> cellSnippets(index) Then updatedText = updatedText.Replace(cellSnippets(index), cellCode)
         Next
 
         ' Replace the HTML with the updated HTML 
