@@ -8,7 +8,7 @@ Public NotInheritable Class SplashScreen1
         Me.lblVersion.Text = System.String.Format(lblVersion.Text, My.Application.Info.Version.ToString)
 
     End Sub
-    Private Sub _DrawGradiant(ByVal color1 As Color, ByVal color2 As Color, ByVal mode As Drawing2D.LinearGradientMode)
+    Private Sub DrawGradient(ByVal color1 As Color, ByVal color2 As Color, ByVal mode As Drawing2D.LinearGradientMode)
 
         Dim rect As New RectangleF(0, 0, Me.Panel2.Width, Me.Panel2.Height)
         Dim gbrush As New LinearGradientBrush(rect, color1, color2, mode)
@@ -17,18 +17,18 @@ Public NotInheritable Class SplashScreen1
         g.Dispose()
         gbrush.Dispose()
     End Sub
-    Private Sub _DrawInvoiceName(ByVal copyrights As String, ByVal invoicename As Color, ByVal userinfo As Color, ByVal mode As Drawing2D.LinearGradientMode)
+    Private Sub DrawCopyright(ByVal copyright As String, ByVal color1 As Color, ByVal color2 As Color, ByVal mode As Drawing2D.LinearGradientMode)
 
         Dim rect As New RectangleF(0, 0, 100, 19)
-        Dim gbrush As New LinearGradientBrush(rect, invoicename, userinfo, mode)
+        Dim gbrush As New LinearGradientBrush(rect, color1, color2, mode)
         Dim g As Graphics = Me.Panel2.CreateGraphics()
         Dim font As New Font("Verdana", 12.0, FontStyle.Regular, GraphicsUnit.Pixel)
-        g.DrawString(copyrights, font, gbrush, 52, 70)
+        g.DrawString(copyright, font, gbrush, 52, 70)
         g.Dispose()
         font.Dispose()
         gbrush.Dispose()
     End Sub
-    Private Sub _DrawImageeasyScreen(ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub DrawSplashImage(ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim bm As Bitmap = ResourceImages.GetBitmap14()
         ' The pixel at (1,1) is taken as the background colour, so the bitmap must be at least 2x2
         ' pixels.
@@ -38,8 +38,8 @@ Public NotInheritable Class SplashScreen1
     End Sub
 
     Private Sub Panel2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint
-        _DrawGradiant(Drawing.Color.FromArgb(210, 242, 255), Drawing.Color.FromArgb(0, 142, 255), LinearGradientMode.Horizontal)
-        _DrawImageeasyScreen(e)
-        _DrawInvoiceName(My.Application.Info.Copyright, Color.Black, Color.Black, LinearGradientMode.Vertical)
+        DrawGradient(Drawing.Color.FromArgb(210, 242, 255), Drawing.Color.FromArgb(0, 142, 255), LinearGradientMode.Horizontal)
+        DrawSplashImage(e)
+        DrawCopyright(My.Application.Info.Copyright, Color.Black, Color.Black, LinearGradientMode.Vertical)
     End Sub
 End Class

@@ -17,18 +17,18 @@ Public Class dlgHTMLCode
         HtmlCodeBox.Copy()
     End Sub
 
-    Private Sub LinkHTML_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HtmlLink.LinkClicked
+    Private Sub HtmlLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HtmlLink.LinkClicked
         Process.Start("www.lmgtfy.com/?q=html+cheat+sheet")
     End Sub
 
     ''' <summary>
     ''' While the code box has focus, Enter should stay in the text instead of pressing OK.
     ''' </summary>
-    Private Sub txtHTMLCode_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles HtmlCodeBox.Enter
+    Private Sub HtmlCodeBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles HtmlCodeBox.Enter
         Me.AcceptButton = Nothing
     End Sub
 
-    Private Sub txtHTMLCode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles HtmlCodeBox.Leave
+    Private Sub HtmlCodeBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles HtmlCodeBox.Leave
         ' Leaving the box makes Enter press OK again.
         Me.AcceptButton = OkButton
     End Sub

@@ -4,7 +4,7 @@ Public Class dlgLink
     ''' Stays False until Load, so selection changes made while the dialog is being set up leave
     ''' txtURL alone.
     ''' </summary>
-    Dim _mLoaded As Boolean = False
+    Dim loaded As Boolean = False
 
 #Region "Buttons"
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
@@ -25,29 +25,29 @@ Public Class dlgLink
     End Sub
 
     Private Sub dlgLink_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        _mLoaded = True
+        loaded = True
     End Sub
 
-    Private Sub SetTextURL(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLinkType.SelectedIndexChanged
-        If _mLoaded = True Then
-            Dim _Protocol As String = cmbLinkType.Text
+    Private Sub cmbLinkType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLinkType.SelectedIndexChanged
+        If loaded = True Then
+            Dim prefix As String = cmbLinkType.Text
             ' Link gets the web scheme and Email the mail scheme, the prefixes checked below;
             ' Anchor keeps its name.
-            If _Protocol = "Link" Then
-                _Protocol = "http://"
-            ElseIf _Protocol = "Email" Then
-                _Protocol = "mailto:"
+            If prefix = "Link" Then
+                prefix = "http://"
+            ElseIf prefix = "Email" Then
+                prefix = "mailto:"
             End If
             ' Only the leading prefix is swapped.
             If txtURL.Text.StartsWith("Anchor") Then
-                txtURL.Text = _Protocol & txtURL.Text.Substring("Anchor".Length)
+                txtURL.Text = prefix & txtURL.Text.Substring("Anchor".Length)
             ElseIf txtURL.Text.StartsWith("http://") Then
-                txtURL.Text = _Protocol & txtURL.Text.Substring("http://".Length)
+                txtURL.Text = prefix & txtURL.Text.Substring("http://".Length)
             ElseIf txtURL.Text.StartsWith("mailto:") Then
-                txtURL.Text = _Protocol & txtURL.Text.Substring("mailto:".Length)
+                txtURL.Text = prefix & txtURL.Text.Substring("mailto:".Length)
             Else
                 ' Text without a known prefix is discarded and replaced by the bare prefix.
-                txtURL.Text = _Protocol
+                txtURL.Text = prefix
             End If
         End If
     End Sub

@@ -17,7 +17,7 @@ Public Class dlgTemplate
                 End If
                 AppState.Editor._domDocument.write(strhtml)
                 AppState.Editor._domDocument.close()
-                buttonEnabler()
+                EnableEditing()
                 My.Forms.Form1.Text = AppState.Editor.Editor.StatusText
             End If
             AppState.FreeTemplatesDialog.Dispose()
@@ -32,7 +32,7 @@ Public Class dlgTemplate
                     cTemplate = AppState.ReadAllText(.FileName)
                     AppState.Editor._domDocument.write(cTemplate)
                     AppState.Editor._domDocument.close()
-                    ' Checking this first makes buttonEnabler take the branch that updates and
+                    ' Checking this first makes EnableEditing take the branch that updates and
                     ' tidies the HTML code.
                     My.Forms.Form1.OnRadioButton.Checked = True
                     ' Files picked from inside Templates are not copied again; the path check
@@ -44,25 +44,25 @@ Public Class dlgTemplate
                             File.Copy(.FileName, AppState.AppDirectory & "\Templates\" & cFileName)
                         End If
                     End If
-                    buttonEnabler()
+                    EnableEditing()
                 End If
             End With
         Else
             ' Writing an empty document clears any HTML already entered for the listing.
             AppState.Editor._domDocument.write(String.Empty)
             AppState.Editor._domDocument.close()
-            buttonEnabler()
+            EnableEditing()
 
         End If
         ' Runs even when the inner dialog or file picker was cancelled, so the recorded status
         ' follows the radio choice alone.
-        checkTemplate()
+        RecordTemplateStatus()
         Me.Visible = False
         Me.DialogResult = DialogResult.OK
         Me.Close()
 
     End Sub
-    Private Sub buttonEnabler()
+    Private Sub EnableEditing()
         If AppState.IsEditingEnabled Then
             My.Forms.Form1.PreviewButton.Enabled = True
             My.Forms.Form1.ViewHtmlButton.Enabled = True
@@ -78,7 +78,7 @@ Public Class dlgTemplate
         End If
     End Sub
 
-    Private Sub checkTemplate()
+    Private Sub RecordTemplateStatus()
         If rdbFree.Checked Then
             AppState.TemplateStatus = "free"
         ElseIf rdbHTML.Checked Then
