@@ -112,17 +112,16 @@ Public NotInheritable Class SqliteDataAccess
         Exit Function
     End Function
 
-    Function UpdateRecord(ByVal id As Integer, ByVal mode As Byte, ByVal colName As String, ByVal strDBLocation As String, ByVal strTableName As String) As Boolean
+    Function UpdateRecord(ByVal id As Integer, ByVal columnIndex As Byte, ByVal value As String, ByVal strDBLocation As String, ByVal strTableName As String) As Boolean
         Dim cmdSQLite As SQLite.SQLiteCommand = Nothing
         Dim connSQLite As New SQLite.SQLiteConnection
         Try
             connSQLite.ConnectionString = "Data Source=" & strDBLocation & ";Version=3;Password=" & AppState.DatabasePassword & ";"
             connSQLite.Open()
             cmdSQLite = connSQLite.CreateCommand
-            ' mode is the index of the column to set, and colName holds its new value
-            Dim strColumn As String = ColumnName(cmdSQLite, strTableName, mode)
+            Dim strColumn As String = ColumnName(cmdSQLite, strTableName, columnIndex)
             cmdSQLite.CommandText = "UPDATE " & strTableName & " SET [" & strColumn & "] = @value WHERE Id = @id"
-            cmdSQLite.Parameters.AddWithValue("@value", colName)
+            cmdSQLite.Parameters.AddWithValue("@value", value)
             cmdSQLite.Parameters.AddWithValue("@id", id)
             cmdSQLite.ExecuteNonQuery()
             cmdSQLite.Dispose()

@@ -56,19 +56,19 @@ Public Class dlgCustomizeBackgrounds
             cellTemplates = New List(Of String)
             ' Get all the table cells for the ad
             CollectCells(_htmlContent)
-            Dim fullCode As String
-            For Each fullCode In cellSnippets
-                Dim buttonCode As String = fullCode
+            Dim cellSnippet As String
+            For Each cellSnippet In cellSnippets
+                Dim cellTemplate As String = cellSnippet
                 Dim dr As DataRow = myTable.NewRow
-                dr(0) = AppState.ExtractQuotedValue(buttonCode)
-                dr(1) = AppState.TakeValue(buttonCode)
+                dr(0) = AppState.ExtractQuotedValue(cellTemplate)
+                dr(1) = AppState.TakeValue(cellTemplate)
                 dr(2) = "Select"
-                dr(3) = AppState.TakeQuotedValue(buttonCode)
+                dr(3) = AppState.TakeQuotedValue(cellTemplate)
                 dr(4) = "Select"
-                dr(5) = AppState.TakeValueOrDefault(buttonCode)
+                dr(5) = AppState.TakeValueOrDefault(cellTemplate)
                 dr(6) = "Select"
                 myTable.Rows.Add(dr)
-                cellTemplates.Add(buttonCode)
+                cellTemplates.Add(cellTemplate)
             Next
             PagesGrid.DataSource = myTable
             ColumnToDatagridviewButtonColumn("SelectBGColor", 2)

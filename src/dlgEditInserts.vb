@@ -154,9 +154,9 @@ Public Class dlgEditInserts
 		Else
 			txtHTML.Text = "(IMAGES)"
 		End If
-		Dim drPic As DataRow = AppState.BuiltinsTable.Rows.Find(lbInserts.SelectedItem.ToString)
-		If drPic IsNot Nothing Then
-			drPic.Item(2) = txtHTML.Text
+		Dim drBuiltin As DataRow = AppState.BuiltinsTable.Rows.Find(lbInserts.SelectedItem.ToString)
+		If drBuiltin IsNot Nothing Then
+			drBuiltin.Item(2) = txtHTML.Text
 		End If
 	End Sub
 
