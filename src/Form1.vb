@@ -395,8 +395,8 @@ Partial Public Class Form1
     ' Code Functions (saving code, open code, clean code ,write text format )
 
     Private Sub SaveCurrentFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
-        ' Only a document with a path in AppState.CurrentFilePath can be saved in place; untitled ones go
-        ' through Save As.
+        ' Only a document with a path in AppState.CurrentFilePath can be saved in place; untitled
+        ' ones go through Save As.
         If AppState.CurrentFilePath <> String.Empty Then
             Dim gCode As String = AppState.Editor.GetEditor.DocumentText
             ' The baseline moves only when the write succeeds, so a failed save still counts as
@@ -787,8 +787,8 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' The buttons change only while a document has a path; IsEditingEnabled is recorded either way and
-    ''' later read by NewProject and SaveFile.
+    ''' The buttons change only while a document has a path; IsEditingEnabled is recorded either
+    ''' way and later read by NewProject and SaveFile.
     ''' </summary>
     Friend Sub SetEditingEnabled(ByVal bstate As Boolean)
         With Me

@@ -170,8 +170,8 @@ Partial Public NotInheritable Class HtmlEditor
 
     Public Sub SetForeColor(ByVal color As [Color])
 
-        ' Runs only after InitializeEditor has set AppState.IsEditorReady. Only R, G and B reach the
-        ' command, so alpha is dropped.
+        ' Runs only after InitializeEditor has set AppState.IsEditorReady. Only R, G and B reach
+        ' the command, so alpha is dropped.
         If AppState.IsEditorReady Then
             Dim val = String.Format(StringResources.ResolveString(1783986414), color.R, color.G, color.B)
             Editor.Document.ExecCommand(StringResources.ResolveString(1783986430), False, val)
@@ -199,8 +199,8 @@ Partial Public NotInheritable Class HtmlEditor
 
     Public Sub SetBackColor(ByVal color As [Color])
 
-        ' Runs only after InitializeEditor has set AppState.IsEditorReady. Only R, G and B reach the
-        ' command, so alpha is dropped.
+        ' Runs only after InitializeEditor has set AppState.IsEditorReady. Only R, G and B reach
+        ' the command, so alpha is dropped.
         If AppState.IsEditorReady Then
             Dim val = String.Format(StringResources.ResolveString(1783986414), color.R, color.G, color.B)
             Editor.Document.ExecCommand(StringResources.ResolveString(1783986184), False, val)
@@ -450,8 +450,8 @@ Partial Public NotInheritable Class HtmlEditor
 
     Private Sub cmbFontSize_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbFontSize.SelectedIndexChanged
 
-        ' Ignored until InitializeEditor sets AppState.IsEditorReady, so the initial SelectedIndex = 2
-        ' does not touch the document.
+        ' Ignored until InitializeEditor sets AppState.IsEditorReady, so the initial SelectedIndex
+        ' = 2 does not touch the document.
         If AppState.IsEditorReady Then
             Editor.Document.ExecCommand(StringResources.ResolveString(1783986387), False, cmbFontSize.Text)
         End If
@@ -872,8 +872,8 @@ Partial Public NotInheritable Class HtmlEditor
         ' Enable Editor
         Editor.AttachDocumentEvent()
 
-        ' This is set last, so every handler that checks AppState.IsEditorReady ignores the selection
-        ' changes made during setup above.
+        ' This is set last, so every handler that checks AppState.IsEditorReady ignores the
+        ' selection changes made during setup above.
         AppState.IsEditorReady = True
 
     End Sub
